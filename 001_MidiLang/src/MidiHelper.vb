@@ -43,7 +43,7 @@ Public Class MidiHelper
     Public Async Function CompileToMid() As Task(Of String)
         Dim bytes = Await CompileToMidBytes()
         '直接保存到指定的目录
-        Dim folder = $"{Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)}\MidiFun"
+        Dim folder = $"{Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)}/MidiFun"
         If (Not IO.Directory.Exists(folder)) Then
             IO.Directory.CreateDirectory(folder)
         End If
@@ -69,6 +69,8 @@ Public Class MidiHelper
             Dim SampleList = interpreter.StringToSample(exp)
 
             Dim events As New List(Of MidFile.MTrk.IMidiEvent)
+            ' A SetTone value is the first track's program change, written before all its events.
+            If StartTone.HasValue And trackNo = 0 Then events.Add(New MidFile.MTrk.ChangeToneEvent() With {.Wait = {0}, .Tone = StartTone.Value})
             ' Starts at 64, so a first sample with tone 64 emits no program change.
             Dim beforeTone As Byte = 64
             For Each sampleItem In SampleList
@@ -109,8 +111,9 @@ Public Class MidiHelper
         TrackExpression2 = ""
     End Sub
 
+    Private StartTone As Byte?
     Public Sub SetTone(ByVal tone As Byte)
-
+        StartTone = tone
     End Sub
 
     Public Sub DoQupu(ByVal t, ByVal f, ByVal pu)
