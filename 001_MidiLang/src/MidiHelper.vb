@@ -22,6 +22,7 @@ Public Class MidiHelper
         If CurTrackCount = 1 Then
             '单轨
             TheMidFile.Head = New Byte() {0, 1, 0, 2, 0, 120}
+            If TheMidFile.MTrks.Count = 2 Then TheMidFile.MTrks.RemoveAt(1)
             CompileTracks(expression)
         ElseIf CurTrackCount = 2 Then
             '双轨
@@ -52,7 +53,7 @@ Public Class MidiHelper
         End If
         ' The name has one-second resolution.
         Dim fileName = IO.Path.Combine($"{folder}/mid", $"mid_{Date.Now.ToString("yyyyMMddHHmmss")}.mid")
-        Using fs = IO.File.OpenWrite(fileName)
+        Using fs = IO.File.Create(fileName)
             Await fs.WriteAsync(bytes, 0, bytes.Length)
         End Using
 

@@ -131,7 +131,7 @@ Public Class ChatViewModel : Implements INotifyPropertyChanged
                                   ' Checked at call time, so MsgReceivedAction can be assigned
                                   ' after construction.
                                   If Me.MsgReceivedAction IsNot Nothing Then
-                                      Me.MsgReceivedAction(t, s)
+                                      Me.MsgReceivedAction.Invoke(t, s)
                                   End If
                               End Sub)
     End Sub

@@ -44,7 +44,7 @@ Public Class MidiHelper
             Dim MidByte() As Byte = TheMidFile.ToBytes
             ' The name has one-second resolution, so two runs within one second share a path.
             Dim filePath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), $"mid_{DateTime.Now.ToString("yyyyMMddHHmmss")}.mid")
-            Using stream = File.OpenWrite(filePath)
+            Using stream = File.Create(filePath)
                 Await stream.WriteAsync(MidByte, 0, MidByte.Length)
             End Using
             Return filePath

@@ -44,6 +44,7 @@ Public Class MidiHelperWithLua
     Public Shared Current As New MidiHelperWithLua
 
     Public Sub SetTone(tone As Byte)
+        MyBase.SetTone(tone)
     End Sub
 
     Public Overloads Sub DoQupu(t, f, pu)

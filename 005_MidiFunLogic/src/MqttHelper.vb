@@ -1,6 +1,6 @@
 Imports MQTTnet
-Imports MQTTnet.Client
-Imports MQTTnet.Client.Options
+Imports MQTTnet.Packets
+Imports MQTTnet.Protocol
 Imports Xamarin.Forms
 
 Public Class MqttHelper
@@ -16,11 +16,11 @@ Public Class MqttHelper
         ' The client and its handlers are created only once. Later calls reuse them, so handlers
         ' are never attached twice.
         If mqttClient Is Nothing Then
-            Dim factory = New MqttFactory()
+            Dim factory = New MqttClientFactory()
             mqttClient = factory.CreateMqttClient()
-            AddHandler mqttClient.Connected, AddressOf MqttClient_Connected
-            AddHandler mqttClient.ApplicationMessageReceived, AddressOf MqttClient_ApplicationMessageReceived
-            AddHandler mqttClient.Disconnected, AddressOf MqttClient_Disconnected
+            AddHandler mqttClient.ConnectedAsync, AddressOf MqttClient_Connected
+            AddHandler mqttClient.ApplicationMessageReceivedAsync, AddressOf MqttClient_ApplicationMessageReceived
+            AddHandler mqttClient.DisconnectedAsync, AddressOf MqttClient_Disconnected
 
         End If
 
@@ -35,9 +35,8 @@ Public Class MqttHelper
             .WithClientId(clientId) _
             .WithTcpServer(server, port) _
             .WithCredentials(user, passWord) _
-            .WithWillMessage(New MqttApplicationMessageBuilder() _
-            .WithTopic("midifunuseroffline") _
-            .WithPayload(clientId).Build) _
+            .WithWillTopic("midifunuseroffline") _
+            .WithWillPayload(clientId) _
             .WithCleanSession _
             .Build()
 
@@ -51,15 +50,15 @@ Public Class MqttHelper
     Public Delegate Sub MqttConnectedDelegate(e As EventArgs)
     Public Delegate Sub MqttLostConnectedDelegate(e As EventArgs)
 
-    Private Async Sub MqttClient_Connected(sender As Object, e As EventArgs)
+    Private Async Function MqttClient_Connected(e As MqttClientConnectedEventArgs) As Task
         ' With a clean session the broker forgets subscriptions, so each connect resubscribes the
         ' list given to StartMqtt before notifying the app.
         For Each t In ToSubscribes
             Await Subscribe(t)
         Next
         MqttConnectedHandler.Invoke(e)
-    End Sub
-    Private Async Sub MqttClient_Disconnected(sender As Object, e As EventArgs)
+    End Function
+    Private Async Function MqttClient_Disconnected(e As MqttClientDisconnectedEventArgs) As Task
         MqttLostConnectedHandler.Invoke(e)
         Try
             ' Waits 10 seconds, then reconnects with the stored options. A failed attempt is
@@ -69,7 +68,7 @@ Public Class MqttHelper
         Catch ex As Exception
 
         End Try
-    End Sub
+    End Function
 
     Public Async Sub Publish(topic As String, msg As String)
 
@@ -82,7 +81,7 @@ Public Class MqttHelper
         Dim message = New MqttApplicationMessageBuilder() _
                     .WithTopic(topic) _
                     .WithPayload(msg) _
-                    .WithAtMostOnceQoS() _
+                    .WithQualityOfServiceLevel(MqttQualityOfServiceLevel.AtMostOnce) _
                     .WithRetainFlag(False) _
                     .Build()
         Await mqttClient.PublishAsync(message)
@@ -98,7 +97,7 @@ Public Class MqttHelper
         ' restored on connect.
         If Not mqttClient.IsConnected Then Return
 
-        Dim options As TopicFilter = New TopicFilterBuilder() _
+        Dim options As MqttTopicFilter = New MqttTopicFilterBuilder() _
                 .WithTopic(topic) _
                 .WithAtMostOnceQoS() _
                 .Build()
@@ -106,9 +105,9 @@ Public Class MqttHelper
 
     End Function
 
-    Private Sub MqttClient_ApplicationMessageReceived(sender As Object, e As MqttApplicationMessageReceivedEventArgs)
+    Private Async Function MqttClient_ApplicationMessageReceived(e As MqttApplicationMessageReceivedEventArgs) As Task
         MessageReceivedHandler?.Invoke(e)
-    End Sub
+    End Function
     Public MessageReceivedHandler As MessageReceivedDelegate
     Private ToSubscribes As IEnumerable(Of String)
     Public Async Sub StartMqtt(address As String, port As Integer, user As String, passWord As String, clientId As String, Subscribes As IEnumerable(Of String))
