@@ -9,6 +9,7 @@ namespace MidiFun
     [XamlCompilation(XamlCompilationOptions.Compile)]
     public partial class Browser : ContentPage
     {
+        public Command<string> PageNavCommand { get; set; }
         public Browser()
         {
             InitializeComponent();

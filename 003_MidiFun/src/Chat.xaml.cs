@@ -57,7 +57,7 @@ namespace MidiFun
             {
                 // Leaving the page marks every message in the app-wide list as read by storing its
                 // count.
-                App.Current.ReadedMsgCount = App.Current.Msgs.Count;
+                Logic.App.Current.ReadedMsgCount = Logic.App.Current.Msgs.Count;
             };
         }
     }

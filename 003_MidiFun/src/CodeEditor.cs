@@ -3,7 +3,7 @@ using Xamarin.Forms;
 
 namespace MidiFun
 {
-    public class CodeEditor : Editor
+    public class CodeEditor : Xamarin.Forms.Editor
     {
         /// <summary>
         /// Registered name must stay "EnterCommand" to match the CLR property; default is null, so

@@ -21,7 +21,7 @@ namespace MidiFun
         protected override bool OnBackButtonPressed()
         {
             // A true result means the view model consumed the back press, so the page stays open.
-            if ((bool)((IndexViewModel)BindingContext).DoBack.DynamicInvoke())
+            if ((bool)((TopViewModel)BindingContext).DoBack.DynamicInvoke())
             {
                 return true;
             }
@@ -35,26 +35,26 @@ namespace MidiFun
         {
             var bc = ((VisualElement)sender).BindingContext;
 
-            App.RouteNav("//edit?name=q", (CodeItem)bc);
+            Logic.App.RouteNav("//edit?name=q", (CodeItem)bc);
         }
 
         private async void ItemsListView_ItemTapped(object sender, ItemTappedEventArgs e)
         {
             // Set before the editor is constructed, because the editor takes its piece from this
             // shared value.
-            App.NavParameter = (CodeItem)e.Item;
+            Logic.App.NavParameter = (CodeItem)e.Item;
             await this.Navigation.PushModalAsync(new Editor());
         }
 
         private async void iPlayerButton_Clicked(object sender, EventArgs e)
         {
-            App.NavParameter = ((VisualElement)sender).BindingContext;
+            Logic.App.NavParameter = ((VisualElement)sender).BindingContext;
 
             await this.Navigation.PushModalAsync(new iPlayer());
 
             // The player was already constructed with the tapped item before the push, so clearing
             // it here keeps a stale item from reaching the next page.
-            App.NavParameter = null;
+            Logic.App.NavParameter = null;
         }
     }
 }

@@ -7,6 +7,7 @@ using Android.Runtime;
 using Android.Views;
 using Android.Views.InputMethods;
 using Java.Lang;
+using Activity = Android.App.Activity;
 
 namespace MidiFun.Droid
 {

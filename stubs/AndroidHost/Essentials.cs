@@ -75,3 +75,53 @@ namespace Xamarin.Essentials
         }
     }
 }
+
+namespace Xamarin.Essentials
+{
+    /// <summary>The app's key-value settings, kept for the life of the process.</summary>
+    public static class Preferences
+    {
+        static readonly Dictionary<string, object> values = new Dictionary<string, object>();
+
+        static T Get<T>(string key, T defaultValue)
+        {
+            lock (values) return values.TryGetValue(key, out var v) && v is T t ? t : defaultValue;
+        }
+
+        static void Put(string key, object value) { lock (values) values[key] = value; }
+
+        public static string Get(string key, string defaultValue) => Get<string>(key, defaultValue);
+        public static double Get(string key, double defaultValue) => Get<double>(key, defaultValue);
+        public static void Set(string key, string value) => Put(key, value);
+        public static void Set(string key, bool value) => Put(key, value);
+    }
+}
+
+namespace Xamarin.Essentials
+{
+    /// <summary>The device's clipboard: one text.</summary>
+    public static class Clipboard
+    {
+        static string text;
+
+        public static bool HasText => !string.IsNullOrEmpty(text);
+        public static Task SetTextAsync(string value) { text = value; return Task.CompletedTask; }
+        public static Task<string> GetTextAsync() => Task.FromResult(text);
+    }
+}
+
+namespace Xamarin.Essentials
+{
+    /// <summary>Where Essentials is handed the application and activity it works for.</summary>
+    public static class Platform
+    {
+        public static Android.App.Application Application { get; private set; }
+        public static Android.App.Activity CurrentActivity { get; private set; }
+
+        public static void Init(Android.App.Application application) => Application = application;
+
+        public static void Init(Android.App.Activity activity, Android.OS.Bundle bundle) => CurrentActivity = activity;
+
+        public static void OnRequestPermissionsResult(int requestCode, string[] permissions, Android.Content.PM.Permission[] grantResults) { }
+    }
+}

@@ -34,6 +34,8 @@ namespace Xamarin.Forms
             Device.PlatformServices = new PlatformServices();
             Device.Info = new ScreenInfo();
             DependencyService.Register<ISystemResourcesProvider, SystemResources>();
+            // The renderers the app exports, found as Android's backend finds them.
+            Registrar.RegisterAll(new[] { typeof(ExportRendererAttribute) });
             MessagingCenter.Subscribe<Page, AlertArguments>(typeof(Forms), "Xamarin.SendAlert", (page, args) =>
             {
                 Show(args.Title, args.Message);
@@ -127,14 +129,4 @@ namespace Xamarin.Forms
             public SizeRequest GetNativeSize(VisualElement view, double widthConstraint, double heightConstraint) => new SizeRequest(new Size(0, 0));
         }
     }
-}
-
-namespace Android.Content
-{
-    public class Context { }
-}
-
-namespace Android.OS
-{
-    public class Bundle { }
 }

@@ -50,8 +50,3 @@ namespace Android.Media
         }
     }
 }
-
-namespace Java.Lang
-{
-    public class IllegalStateException : Exception { }
-}

@@ -15,6 +15,8 @@ using Android.Views;
 using Android.Views.InputMethods;
 using Xamarin.Forms.Platform.Android.FastRenderers;
 
+[assembly: ExportRenderer(typeof(MidiFun.CodeEditor), typeof(MidiFun.Droid.Renderers.CodeEditorRender))]
+
 namespace MidiFun.Droid.Renderers
 {
     /// <summary>
@@ -31,7 +33,7 @@ namespace MidiFun.Droid.Renderers
             this.context = (Android.App.Activity)context;
         }
 
-        protected override void OnElementChanged(ElementChangedEventArgs<Editor> e)
+        protected override void OnElementChanged(ElementChangedEventArgs<Xamarin.Forms.Editor> e)
         {
             base.OnElementChanged(e);
             var oldElement = e.OldElement as CodeEditor;
