@@ -120,7 +120,8 @@ end
                       If String.IsNullOrWhiteSpace(item.url) Then
 
                       Else
-
+                          App.NavParameter = item
+                          PageNavCommand.Execute("iPlayer")
                       End If
                   Catch ex As Exception
                       ShowHideMsgCommand.Execute(ex.Message)
@@ -251,10 +252,10 @@ end
     End Property
 
     ''' <summary>
-    ''' This constructor does not call the parameterless one, so it leaves the helper's debug and
-    ''' message commands unset by this instance.
+    ''' Like the parameterless one, it connects the helper's debug and message output to this page.
     ''' </summary>
     Public Sub New(_view As Page)
+        Me.New()
         Me.View = _view
     End Sub
 

@@ -103,7 +103,10 @@ end
 
     Public Property GoPlayMidCommand As ICommand = New Command(Async Sub(item As MidItem)
                                                                   Try
-                                                                      String.IsNullOrWhiteSpace(item.url)
+                                                                      If Not String.IsNullOrWhiteSpace(item.url) Then
+                                                                          App.NavParameter = item
+                                                                          PageNavCommand.Execute("iPlayer")
+                                                                      End If
                                                                   Catch ex As Exception
                                                                       ShowHideMsgCommand.Execute(ex.Message)
                                                                   End Try
@@ -259,8 +262,7 @@ end
     ''' 页面初始化，初始化相关事件运行自定义命令
     ''' </summary>
     Public Sub New()
-        ' Only this constructor connects the helper's output. New(_view) leaves it as it was and
-        ' does not call this one.
+        ' Connects the helper's output to this page, the last one opened.
         With MidiHelper
             .DebugWriteLineCommand = New Command(Sub(s As String)
                                                      DebugText += vbCrLf & s
@@ -284,6 +286,7 @@ end
     ''' alerts.
     ''' </summary>
     Public Sub New(_view As Page)
+        Me.New()
         View = _view
     End Sub
     Public Property View As Page

@@ -19,6 +19,8 @@ static class Host
     {
         Environment.SetEnvironmentVariable("HOME", Home);
         Directory.CreateDirectory(Path.Combine(Home, ".local", "share"));
+        // The web service stand-in, reached as the app reaches its service: through the proxy setting.
+        Environment.SetEnvironmentVariable("http_proxy", CodeShareServer.StartAsync().GetAwaiter().GetResult());
     }
 
     public static string Marker => Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "FirstLaunch");
@@ -36,4 +38,22 @@ static class Host
         root.Descendants().OfType<T>().First(e => match == null || match(e));
 
     public static void Tap(Button button) => ((IButtonController)button).SendClicked();
+
+    /// <summary>The page of the frame's index-th content (Index, Top, Mine, iCenter), as its tab makes it.</summary>
+    public static Page Content(MidiFun.Frame frame, int index) =>
+        ((IShellContentController)frame.Items[0].Items.SelectMany(t => t.Items).ElementAt(index)).GetOrCreateContent();
+
+    /// <summary>The page last opened over the frame.</summary>
+    public static Page Top(MidiFun.Frame frame) => frame.Navigation.ModalStack.LastOrDefault();
+
+    /// <summary>Waits for work a command started in the background.</summary>
+    public static void Until(Func<bool> done, int seconds = 20)
+    {
+        var end = DateTime.Now.AddSeconds(seconds);
+        while (!done())
+        {
+            if (DateTime.Now > end) throw new TimeoutException();
+            System.Threading.Thread.Sleep(20);
+        }
+    }
 }

@@ -23,7 +23,7 @@ public class StartTests
 
         Assert.True(File.Exists(Host.Marker));
         var frame = Assert.IsType<MidiFun.Frame>(Application.Current.MainPage);
-        var tabs = frame.Items.Single().Items;
+        var tabs = frame.Items[0].Items;
         Assert.Equal(new[] { "电圈", "创作", "学习" }, tabs.Select(t => t.Title.Trim()));
         var pages = tabs.SelectMany(t => t.Items).Select(c => ((IShellContentController)c).GetOrCreateContent()).ToList();
         Assert.Collection(pages,
@@ -48,7 +48,7 @@ public class StartTests
     public void BackWithAMessageShownClosesItAndStays()
     {
         var frame = Host.StartToFrame();
-        foreach (var page in frame.Items.Single().Items.SelectMany(t => t.Items).Select(c => ((IShellContentController)c).GetOrCreateContent()).Where(p => !(p is iCenter)))
+        foreach (var page in frame.Items[0].Items.SelectMany(t => t.Items).Select(c => ((IShellContentController)c).GetOrCreateContent()).Where(p => !(p is iCenter)))
         {
             dynamic vm = page.BindingContext;
             vm.ShowHideMsgCommand.Execute("消息");
