@@ -1,8 +1,11 @@
 // Stand-in for Xamarin.Forms' Android backend (Xamarin.Forms.Platform.Android): the activity that
 // hosts a Forms application, and the renderer bases the app's renderers derive from. It makes no
-// native views: LoadApplication keeps the application and starts it as the activity starts.
+// native views: LoadApplication keeps the application and starts it as the activity starts, and
+// each page it shows (the main page, modal pages and what joins them) is marked as the platform
+// marks what it renders, so that layout, alerts and prompts run.
 using System;
 using System.ComponentModel;
+using System.Linq;
 using Android.Content;
 
 namespace Xamarin.Forms.Platform.Android
@@ -18,6 +21,17 @@ namespace Xamarin.Forms.Platform.Android
         {
             Application = application ?? throw new ArgumentNullException(nameof(application));
             Application.Current = application;
+            Show(application.MainPage);
+            application.PropertyChanged += (s, e) => { if (e.PropertyName == nameof(Application.MainPage)) Show(application.MainPage); };
+            application.ModalPushed += (s, e) => Show(e.Modal);
+            application.DescendantAdded += (s, e) => Show(e.Element);
+        }
+
+        static void Show(Element element)
+        {
+            if (element == null) return;
+            foreach (var e in new[] { element }.Concat(element.Descendants()))
+                if (e is VisualElement v) v.IsPlatformEnabled = true;
         }
 
         protected override void OnStart()

@@ -13,10 +13,12 @@ using System.Web;
 using System.Xml.Linq;
 using Microsoft.AspNetCore.Builder;
 using Microsoft.AspNetCore.Http;
+using Microsoft.Extensions.Logging;
 
 public static class CodeShareServer
 {
     static readonly List<XElement> pieces = new List<XElement>();
+    static WebApplication running;
 
     public static async Task Main(string[] args)
     {
@@ -24,17 +26,22 @@ public static class CodeShareServer
         await app.RunAsync();
     }
 
-    /// <summary>Starts the service on a free local port and gives its address.</summary>
-    public static async Task<string> StartAsync()
+    /// <summary>Starts the service on a local address (a free port by default) and gives it.</summary>
+    public static async Task<string> StartAsync(string url = "http://127.0.0.1:0")
     {
-        var app = Build(new[] { "--urls", "http://127.0.0.1:0" });
-        await app.StartAsync();
-        return app.Urls.First();
+        running = Build(new[] { "--urls", url });
+        await running.StartAsync();
+        return running.Urls.First();
     }
+
+    /// <summary>Takes the service down; the pieces it holds stay for its next start.</summary>
+    public static Task StopAsync() => running.StopAsync();
 
     static WebApplication Build(string[] args)
     {
-        var app = WebApplication.Create(args);
+        var builder = WebApplication.CreateBuilder(args);
+        builder.Logging.SetMinimumLevel(LogLevel.Warning);
+        var app = builder.Build();
         var data = Path.Combine(AppContext.BaseDirectory, "data");
         app.MapGet("/App_Apps/MidiFun/dongtai", (int page, int pagesize) => List(Enumerable.Reverse(Snapshot()), page, pagesize));
         app.MapGet("/App_Apps/MidiFun/top", (int page, int pagesize) => List(Snapshot(), page, pagesize));

@@ -20,8 +20,10 @@ static class Host
         Environment.SetEnvironmentVariable("HOME", Home);
         Directory.CreateDirectory(Path.Combine(Home, ".local", "share"));
         // The web service stand-in, reached as the app reaches its service: through the proxy setting.
-        Environment.SetEnvironmentVariable("http_proxy", CodeShareServer.StartAsync().GetAwaiter().GetResult());
+        Environment.SetEnvironmentVariable("http_proxy", Service = CodeShareServer.StartAsync().GetAwaiter().GetResult());
     }
+
+    public static string Service;
 
     public static string Marker => Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "FirstLaunch");
 
@@ -36,6 +38,9 @@ static class Host
 
     public static T Find<T>(Element root, Func<T, bool> match = null) where T : Element =>
         root.Descendants().OfType<T>().First(e => match == null || match(e));
+
+    public static void Sign(string name, string contact) =>
+        MidiFun.Logic.DataHelper.SaveConfig(new System.Xml.Linq.XElement("config", new System.Xml.Linq.XElement("uinfo", new System.Xml.Linq.XAttribute("name", name), new System.Xml.Linq.XAttribute("contact", contact))));
 
     public static void Tap(Button button) => ((IButtonController)button).SendClicked();
 
