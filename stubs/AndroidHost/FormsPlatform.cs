@@ -2,7 +2,7 @@
 // hosts a Forms application, and the renderer bases the app's renderers derive from. It makes no
 // native views: LoadApplication keeps the application and starts it as the activity starts, and
 // each page it shows (the main page, modal pages and what joins them) is marked as the platform
-// marks what it renders, so that layout, alerts and prompts run.
+// marks what it renders, so that layout, alerts and prompts run; modal pages appear and disappear.
 using System;
 using System.ComponentModel;
 using System.Linq;
@@ -23,7 +23,8 @@ namespace Xamarin.Forms.Platform.Android
             Application.Current = application;
             Show(application.MainPage);
             application.PropertyChanged += (s, e) => { if (e.PropertyName == nameof(Application.MainPage)) Show(application.MainPage); };
-            application.ModalPushed += (s, e) => Show(e.Modal);
+            application.ModalPushed += (s, e) => { Show(e.Modal); e.Modal.SendAppearing(); };
+            application.ModalPopped += (s, e) => e.Modal.SendDisappearing();
             application.DescendantAdded += (s, e) => Show(e.Element);
         }
 
