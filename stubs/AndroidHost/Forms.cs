@@ -30,6 +30,8 @@ namespace Xamarin.Forms
 
         public static void Init(Android.Content.Context activity, Android.OS.Bundle bundle)
         {
+            // The activity's thread is the app's main thread; like Android's, it has a synchronization context.
+            if (SynchronizationContext.Current == null) SynchronizationContext.SetSynchronizationContext(new SynchronizationContext());
             if (IsInitialized) return;
             Device.PlatformServices = new PlatformServices();
             Device.Info = new ScreenInfo();

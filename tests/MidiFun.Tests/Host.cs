@@ -42,7 +42,7 @@ static class Host
     public static void Sign(string name, string contact) =>
         MidiFun.Logic.DataHelper.SaveConfig(new System.Xml.Linq.XElement("config", new System.Xml.Linq.XElement("uinfo", new System.Xml.Linq.XAttribute("name", name), new System.Xml.Linq.XAttribute("contact", contact))));
 
-    public static void Tap(Button button) => ((IButtonController)button).SendClicked();
+    public static void Tap(IButtonController button) => button.SendClicked();
 
     /// <summary>The page of the frame's index-th content (Index, Top, Mine, iCenter), as its tab makes it.</summary>
     public static Page Content(MidiFun.Frame frame, int index) =>
