@@ -70,7 +70,7 @@ namespace Rentevia.Code {
 		{
 			// A handle that is already set means Java created this exception first. Returning here
 			// avoids building a second Java object.
-			if (((global::Java.Lang.Object) this).Handle != IntPtr.Zero)
+			if (Handle != IntPtr.Zero)
 				return;
 
 			// The message reference must stay valid through both StartCreateInstance and

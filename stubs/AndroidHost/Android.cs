@@ -56,6 +56,43 @@ namespace Android.OS
     }
 
     public interface IBinder { }
+
+    [Flags]
+    public enum ParcelableWriteFlags { None = 0, ReturnValue = 1 }
+
+    public sealed class Parcel : Java.Lang.Object { }
+
+    public interface IParcelable : Android.Runtime.IJavaObject
+    {
+        int DescribeContents();
+        void WriteToParcel(Parcel dest, ParcelableWriteFlags flags);
+    }
+
+    public interface IParcelableCreator : Android.Runtime.IJavaObject { }
+}
+
+namespace Android.Graphics.Drawables
+{
+    public class Drawable : Java.Lang.Object { }
+}
+
+namespace Android.Util
+{
+    public interface IAttributeSet : Android.Runtime.IJavaObject { }
+
+    public class SparseArray : Java.Lang.Object { }
+}
+
+namespace Java.IO
+{
+    public abstract class Reader : Java.Lang.Object
+    {
+        protected Reader(IntPtr handle, Android.Runtime.JniHandleOwnership transfer) : base(handle, transfer) { }
+        public abstract void Close();
+        public abstract int Read(char[] buffer, int offset, int count);
+    }
+
+    public class File : Java.Lang.Object { }
 }
 
 namespace Android.Graphics
@@ -160,6 +197,7 @@ namespace Android.Views
     {
         public View() { }
         public View(Context context) { Context = context; }
+        protected View(IntPtr javaReference, Android.Runtime.JniHandleOwnership transfer) : base(javaReference, transfer) { }
 
         public Context Context { get; }
         public ViewStates Visibility { get; set; }
@@ -236,7 +274,7 @@ namespace Android.Views
     [Flags]
     public enum KeyEventFlags { SoftKeyboard = 2, KeepTouchMode = 4 }
 
-    public class KeyEvent
+    public class KeyEvent : Java.Lang.Object
     {
         public KeyEvent(long downTime, long eventTime, KeyEventActions action, Keycode code, int repeat, int metaState, int deviceId, int scancode, KeyEventFlags flags)
         {
@@ -347,15 +385,63 @@ namespace Android
 
 namespace Java.Lang
 {
-    public class Object : IDisposable
+    public class Object : Android.Runtime.IJavaObject, Java.Interop.IJavaPeerable
+    {
+        public Object() { }
+        public Object(IntPtr handle, Android.Runtime.JniHandleOwnership transfer) { Handle = handle; }
+
+        public IntPtr Handle { get; private set; }
+        public virtual Java.Interop.JniPeerMembers JniPeerMembers => null;
+        protected virtual IntPtr ThresholdClass => IntPtr.Zero;
+        protected virtual Type ThresholdType => GetType();
+
+        protected void SetHandle(IntPtr value, Android.Runtime.JniHandleOwnership transfer) => Handle = value;
+
+        public static T GetObject<T>(IntPtr handle, Android.Runtime.JniHandleOwnership transfer) where T : class, Android.Runtime.IJavaObject =>
+            handle == IntPtr.Zero ? null : throw new Java.Interop.JavaUnavailableException();
+
+        public static T GetObject<T>(IntPtr jnienv, IntPtr handle, Android.Runtime.JniHandleOwnership transfer) where T : class, Android.Runtime.IJavaObject =>
+            GetObject<T>(handle, transfer);
+
+        public void Dispose() => Dispose(true);
+        protected virtual void Dispose(bool disposing) { }
+    }
+
+    public interface ICharSequence : Android.Runtime.IJavaObject, IEnumerable<char>
+    {
+        char CharAt(int index);
+        int Length();
+        ICharSequence SubSequenceFormatted(int start, int end);
+        string ToString();
+    }
+
+    public sealed class String : Object, ICharSequence
+    {
+        readonly string value;
+        public String(string value) { this.value = value; }
+        public char CharAt(int index) => value[index];
+        public int Length() => value.Length;
+        public ICharSequence SubSequenceFormatted(int start, int end) => new String(value.Substring(start, end - start));
+        public override string ToString() => value;
+        public IEnumerator<char> GetEnumerator() => value.GetEnumerator();
+        System.Collections.IEnumerator System.Collections.IEnumerable.GetEnumerator() => GetEnumerator();
+    }
+
+    public abstract class Enum : Object
+    {
+        protected Enum(IntPtr handle, Android.Runtime.JniHandleOwnership transfer) : base(handle, transfer) { }
+    }
+
+    public class Exception : System.Exception, Android.Runtime.IJavaObject, Java.Interop.IJavaPeerable
     {
         public IntPtr Handle => IntPtr.Zero;
         public void Dispose() { }
-    }
-
-    public interface ICharSequence
-    {
-        string ToString();
+        public Exception() { }
+        public Exception(IntPtr handle, Android.Runtime.JniHandleOwnership transfer) { }
+        public virtual Java.Interop.JniPeerMembers JniPeerMembers => null;
+        protected virtual IntPtr ThresholdClass => IntPtr.Zero;
+        protected virtual Type ThresholdType => GetType();
+        protected void SetHandle(IntPtr value, Android.Runtime.JniHandleOwnership transfer) { }
     }
 
     public static class JavaSystem

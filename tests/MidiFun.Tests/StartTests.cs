@@ -42,6 +42,7 @@ public class StartTests
         Assert.IsType<MidiFun.Frame>(Application.Current.MainPage);
         Assert.Equal("Frame: 电圈 / 电音社区", Start.Describe(Application.Current.MainPage));
         Assert.Equal("CodeEditorRender", Xamarin.Forms.Internals.Registrar.Registered.GetHandlerType(typeof(CodeEditor))?.Name);
+        Assert.Equal("myEditorRender", Xamarin.Forms.Internals.Registrar.Registered.GetHandlerType(typeof(myEditor))?.Name);
     }
 
     [Fact]

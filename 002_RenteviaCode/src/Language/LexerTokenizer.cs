@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using Android.Runtime;
+using Java.Interop;
 
 namespace Rentevia.Code.Language {
 	// Metadata.xml XPath class reference: path="/api/package[@name='rentevia.code.language']/class[@name='LexerTokenizer']"
@@ -60,10 +61,10 @@ namespace Rentevia.Code.Language {
 			global::Rentevia.Code.Language.LexerTokenizer __this = global::Java.Lang.Object.GetObject<global::Rentevia.Code.Language.LexerTokenizer> (jnienv, native__this, JniHandleOwnership.DoNotTransfer);
 			global::Rentevia.Code.DocumentProvider hDoc = global::Java.Lang.Object.GetObject<global::Rentevia.Code.DocumentProvider> (native_hDoc, JniHandleOwnership.DoNotTransfer);
 			global::Rentevia.Code.Flag _abort = global::Java.Lang.Object.GetObject<global::Rentevia.Code.Flag> (native__abort, JniHandleOwnership.DoNotTransfer);
-			global::System.Collections.Generic.IList<global::Rentevia.Code.Language.Pair> __ret = __this.Tokenize (hDoc, _abort);
+			global::System.Collections.Generic.IList<global::Rentevia.Code.Pair> __ret = __this.Tokenize (hDoc, _abort);
 			// The managed list is turned into a new local reference that is handed back to the
 			// Java caller.
-			return JavaList<global::Rentevia.Code.Language.Pair>.ToLocalJniHandle (__ret);
+			return JavaList<global::Rentevia.Code.Pair>.ToLocalJniHandle (__ret);
 		}
 #pragma warning restore 0169
 
@@ -96,7 +97,7 @@ namespace Rentevia.Code.Language {
 
 		// Metadata.xml XPath method reference: path="/api/package[@name='rentevia.code.language']/class[@name='LexerTokenizer']/method[@name='tokenize' and count(parameter)=2 and parameter[1][@type='rentevia.code.DocumentProvider'] and parameter[2][@type='rentevia.code.Flag']]"
 		[Register ("tokenize", "(Lrentevia/code/DocumentProvider;Lrentevia/code/Flag;)Ljava/util/ArrayList;", "GetTokenize_Lrentevia_code_DocumentProvider_Lrentevia_code_Flag_Handler")]
-		public virtual unsafe global::System.Collections.Generic.IList<global::Rentevia.Code.Language.Pair> Tokenize (global::Rentevia.Code.DocumentProvider hDoc, global::Rentevia.Code.Flag _abort)
+		public virtual unsafe global::System.Collections.Generic.IList<global::Rentevia.Code.Pair> Tokenize (global::Rentevia.Code.DocumentProvider hDoc, global::Rentevia.Code.Flag _abort)
 		{
 			try {
 				// Exactly two slots, in the order of the JNI signature. A null argument goes to
@@ -109,7 +110,7 @@ namespace Rentevia.Code.Language {
 				var __rm = _members.InstanceMethods.InvokeVirtualObjectMethod ("tokenize.(Lrentevia/code/DocumentProvider;Lrentevia/code/Flag;)Ljava/util/ArrayList;", this, __args);
 				// Ownership of the returned Java ArrayList's local reference moves to the list
 				// wrapper.
-				return global::Android.Runtime.JavaList<global::Rentevia.Code.Language.Pair>.FromJniHandle (__rm.Handle, JniHandleOwnership.TransferLocalRef);
+				return global::Android.Runtime.JavaList<global::Rentevia.Code.Pair>.FromJniHandle (__rm.Handle, JniHandleOwnership.TransferLocalRef);
 			} finally {
 				// Keeps the argument wrappers reachable until the Java call has returned, so
 				// collection cannot release their handles mid-call.

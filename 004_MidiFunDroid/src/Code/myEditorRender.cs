@@ -9,8 +9,12 @@ using Rentevia.Code.View;
 
 using Rentevia.Code;
 
+[assembly: Xamarin.Forms.ExportRenderer(typeof(MidiFun.myEditor), typeof(MidiFun.Droid.Code.myEditorRender))]
+
 namespace MidiFun.Droid.Code
 {
+    using CodeEditor = Rentevia.Code.View.CodeEditor;
+
     public class myEditorRender : ViewRenderer<myEditor, CodeEditor>
     {
         private CodeEditor edt;

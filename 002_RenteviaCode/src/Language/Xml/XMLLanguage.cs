@@ -1,5 +1,6 @@
 using System;
 using Android.Runtime;
+using Java.Interop;
 
 namespace Rentevia.Code.Language.Xml {
 	// Metadata.xml XPath class reference: path="/api/package[@name='rentevia.code.language.xml']/class[@name='XMLLanguage']"
