@@ -51,7 +51,7 @@ public class ChatTests
     {
         if (!run)
         {
-            Process.Start("pkill", "-x mosquitto").WaitForExit();
+            Process.Start("sh", "-c \"pkill -x mosquitto; while pgrep -x mosquitto >/dev/null; do sleep 0.1; done\"").WaitForExit();
             return;
         }
         var dir = new DirectoryInfo(AppContext.BaseDirectory);
