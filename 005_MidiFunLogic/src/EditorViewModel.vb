@@ -128,6 +128,7 @@ end
 
     Public Property GoPlayCommand As ICommand = New Command(Async Sub(code As String)
                                                                Try
+                                                                   JoinHelper()
                                                                    ' An empty or blank result means compilation
                                                                    ' produced no file, and the player is not opened.
                                                                    Dim mf = Await MidiHelper.CompileToMid(code)
@@ -145,6 +146,7 @@ end
     Public Property ShareMidCommand As ICommand = New Command(Async Sub(code As String)
                                                                  '分享作品，先保存到本地再分享给第三方
                                                                  Try
+                                                                     JoinHelper()
                                                                      Dim midf = Await MidiHelper.CompileToMid(code)
                                                                      If Not String.IsNullOrWhiteSpace(midf) Then
                                                                          ' The experimental flag is switched on before the
@@ -206,6 +208,7 @@ end
                                                                         ' The script is compiled before asking for a title,
                                                                         ' so a script that does not compile is rejected
                                                                         ' without further prompts.
+                                                                        JoinHelper()
                                                                         Dim midf = Await MidiHelper.CompileToMid(code)
                                                                         '先编译生成midi文件
                                                                         If String.IsNullOrWhiteSpace(midf) Then
@@ -254,15 +257,20 @@ end
     Public Property PageBackCommand As ICommand
 
     ''' <summary>
-    ''' This is the shared MidiHelperWithLua.Current instance, so only the most recently built
-    ''' instance receives its debug and message output.
+    ''' This is the shared MidiHelperWithLua.Current instance, whose output the player page also
+    ''' takes, so the editor joins it to itself again before each compile.
     ''' </summary>
     Private MidiHelper As MidiHelperWithLua = MidiHelperWithLua.Current
     ''' <summary>
     ''' 页面初始化，初始化相关事件运行自定义命令
     ''' </summary>
     Public Sub New()
-        ' Connects the helper's output to this page, the last one opened.
+        JoinHelper()
+    End Sub
+    ''' <summary>
+    ''' Connects the helper's output to this page.
+    ''' </summary>
+    Private Sub JoinHelper()
         With MidiHelper
             .DebugWriteLineCommand = New Command(Sub(s As String)
                                                      DebugText += vbCrLf & s

@@ -54,6 +54,7 @@ Public Class MidiHelper
         End Try
     End Function
     Public Sub New()
+        lua.State.Encoding = Text.Encoding.UTF8
         ' The Lua names are bound by reflection to public methods. Both print and Print reach the
         ' same method.
         lua.RegisterFunction("print", Me, Me.GetType().GetMethod("print"))

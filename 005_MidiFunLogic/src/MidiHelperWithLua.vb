@@ -5,6 +5,7 @@ Public Class MidiHelperWithLua
     Dim lua As NLua.Lua
     Public Sub New()
         lua = New NLua.Lua
+        lua.State.Encoding = Text.Encoding.UTF8
 
         ' Registering the global print replaces Lua's own print, so script output goes to
         ' DebugWriteLineCommand. Both spellings reach the same method.

@@ -43,6 +43,23 @@ public class EditorTests
     }
 
     [Fact]
+    public void AfterThePlayerIsClosedTheEditorShowsItsOwnCompileError()
+    {
+        var (frame, editor, vm) = OpenEditor("DoQupu(11, 4, '1 2 3')");
+        var before = MediaPlayer.Created.Count;
+        vm.CodeCommand.Execute("Play");
+        NextPlayer(before);
+        frame.SendBackButtonPressed();
+        Host.Until(() => Host.Top(frame) == editor);
+
+        vm.CurCode = "DoQupu(11, 4, '1 2 3'";
+        vm.CodeCommand.Execute("Play");
+        Host.Until(() => vm.IsMsgVisible);
+        Assert.Contains("chunk", vm.Msg);
+        Assert.Same(editor, Host.Top(frame));
+    }
+
+    [Fact]
     public void PlayerOpenedWithAPieceCompilesItOrDownloadsItsFile()
     {
         var before = MediaPlayer.Created.Count;

@@ -22,11 +22,11 @@ Public Class LuaCompileTests
     <Fact>
     Public Async Function PrintAndShowMsgReachTheEditorThatRuns() As Task
         Dim vm As New EditorViewModel()
-        Dim path = Await MidiHelperWithLua.Current.CompileToMid("print('hello') ShowMsg('look') DoQupu(11, 4, '1')")
+        Dim path = Await MidiHelperWithLua.Current.CompileToMid("print('你好 hello') ShowMsg('第二条') DoQupu(11, 4, '1')")
 
         Assert.NotNull(path)
-        Assert.EndsWith(vbCrLf & "hello", vm.DebugText)
-        Assert.Equal("look", vm.Msg)
+        Assert.EndsWith(vbCrLf & "你好 hello", vm.DebugText)
+        Assert.Equal("第二条", vm.Msg)
         Assert.True(vm.IsMsgVisible)
     End Function
 
@@ -70,9 +70,9 @@ Public Class LuaCompileTests
         Dim helper As New MidiHelper()
         Dim printed As New List(Of Object)
         helper.DebugWriteLineCommand = New Xamarin.Forms.Command(Sub(s) printed.Add(s))
-        Dim path = Await helper.CompileToMid("print('go') SetTone(7) DoQupu(11, 4, '1 5') DoQupu(11, 4, '-')")
+        Dim path = Await helper.CompileToMid("print('你好 go') SetTone(7) DoQupu(11, 4, '1 5') DoQupu(11, 4, '-')")
 
-        Assert.Equal({"go"}, printed)
+        Assert.Equal({"你好 go"}, printed)
         Dim bytes = File.ReadAllBytes(path)
         Assert.Equal(New Byte() {0, 1, 0, 2, 0, 120}, bytes.Skip(8).Take(6))
         Dim events = TrackEvents(bytes, 1)
