@@ -47,16 +47,21 @@ public class ChatTests
         Host.Tap(Host.Find<Button>(chat, b => b.Text == "发送"));
     }
 
+    /// <summary>Stops the broker that the run started (the one whose id its conf's pid_file holds), or starts it again.</summary>
     static void Broker(bool run)
     {
-        if (!run)
-        {
-            Process.Start("sh", "-c \"pkill -x mosquitto; while pgrep -x mosquitto >/dev/null; do sleep 0.1; done\"").WaitForExit();
-            return;
-        }
         var dir = new DirectoryInfo(AppContext.BaseDirectory);
         while (!File.Exists(Path.Combine(dir.FullName, "tests", "mosquitto.conf"))) dir = dir.Parent;
-        Process.Start("mosquitto", $"-c {Path.Combine(dir.FullName, "tests", "mosquitto.conf")} -d").WaitForExit();
+        var conf = Path.Combine(dir.FullName, "tests", "mosquitto.conf");
+        if (!run)
+        {
+            var pidFile = File.ReadLines(conf).Single(l => l.StartsWith("pid_file ")).Substring("pid_file ".Length);
+            using var broker = Process.GetProcessById(int.Parse(File.ReadAllText(pidFile)));
+            Assert.Equal("mosquitto", broker.ProcessName);
+            broker.Kill();
+            return;
+        }
+        Process.Start("mosquitto", $"-c {conf} -d").WaitForExit();
     }
 
     [Fact]
