@@ -32,7 +32,7 @@ namespace MidiFun
 				System.IO.Path.Combine(
 					Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData),
 					"FirstLaunch"
-				));
+				)).Dispose();
 			// The main page is replaced only after the marker is written.
 			Application.Current.MainPage = (new Frame());
 			this.Navigation.RemovePage(this);

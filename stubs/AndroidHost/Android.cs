@@ -255,6 +255,11 @@ namespace Android.Views
             child.Parent = this;
         }
 
+        public void RemoveView(View child)
+        {
+            if (children.Remove(child)) child.Parent = null;
+        }
+
         public override View FindViewById(int id) => id == Resource.Id.Content ? this : null;
     }
 

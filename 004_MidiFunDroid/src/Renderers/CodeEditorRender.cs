@@ -72,8 +72,8 @@ namespace MidiFun.Droid.Renderers
 
             if (e.HasFocus)
             {
-                // The previous panel is only hidden, not removed, so each focus gain leaves one
-                // more hidden view in the layout.
+                // The previous panel is hidden here and taken off the page when the new one is
+                // built.
                 if (mKeyboardView != null)
                 {
                     mKeyboardView.Visibility = Android.Views.ViewStates.Gone;
@@ -112,12 +112,22 @@ namespace MidiFun.Droid.Renderers
             var layoutParams = new ARelativeLayout.LayoutParams(LayoutParams.MatchParent, LayoutParams.WrapContent);
             layoutParams.AddRule(LayoutRules.AlignParentBottom);
 
+            // Only one panel stays on the page: the one built before is taken off first.
+            (mKeyboardView?.Parent as ViewGroup)?.RemoveView(mKeyboardView);
             mKeyboardView = (KeyboardView)context.LayoutInflater.Inflate(Resource.Layout.Kb, null);
             mKeyboardView.OnKeyboardActionListener = new KeyboardListener(context);
             parent.AddView(mKeyboardView, layoutParams);
 
             // The key layout is assigned after the view is attached to the parent.
             mKeyboardView.Keyboard = new Keyboard(context.ApplicationContext, Resource.Xml.kbcode);
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            // The panel leaves the page with its renderer.
+            if (disposing)
+                (mKeyboardView?.Parent as ViewGroup)?.RemoveView(mKeyboardView);
+            base.Dispose(disposing);
         }
 
         private void EditText_Click(object sender, System.EventArgs e)

@@ -21,14 +21,12 @@ namespace MidiFun.Droid.Renderers
             var layoutParams = new RelativeLayout.LayoutParams(ViewGroup.LayoutParams.MatchParent, ViewGroup.LayoutParams.WrapContent);
             layoutParams.AddRule(LayoutRules.AlignParentBottom);
 
-            // A freshly inflated view with no parent is its own root, so GetChildAt(0) takes the
-            // panel's first child rather than a window container.
-            ViewGroup parent = (ViewGroup)kbView.RootView;
-
-            ViewGroup layoutRel = (ViewGroup)parent.GetChildAt(0);
+            // A freshly inflated view with no parent is its own root and no container, so the
+            // panel gets its own relative layout, in which the rule above pins it to the bottom.
+            ViewGroup layoutRel = new RelativeLayout(this);
             layoutRel.AddView(kbView, layoutParams);
 
-            return kbView;
+            return layoutRel;
         }
 
     }
