@@ -91,7 +91,7 @@ FF 2F 00
         Return bytelist1
     End Function
     Public Function ToBytes1() As Byte()
-        Dim str = demo.Value.Trim().Split(New Char() {" ", vbCr, vbLf})
+        Dim str = demo.Value.Trim().Split(New Char() {" ", vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Dim strToByte = str.Select(Function(s) Byte.Parse(s, NumberStyles.HexNumber)).ToArray()
         Return strToByte
     End Function
@@ -175,7 +175,7 @@ FF 2F 00
             Public Wait() As Byte = New [Byte](0) {}
             Public Action As UpDownAction = UpDownAction.Down
             Public Note As Byte = 64
-            Public Speed As Byte = &HCC '204
+            Public Speed As Byte = 127
             Public Function ToBytes() As Byte() Implements IMidiEvent.ToBytes
                 ' Delta time, status, note, velocity.
                 Return Wait.Concat({CType(Action, Byte), Note, Speed}).ToArray()

@@ -72,8 +72,8 @@ Public Class MidiHelper
             Dim events As New List(Of MidFile.MTrk.IMidiEvent)
             ' A SetTone value is the first track's program change, written before all its events.
             If StartTone.HasValue And trackNo = 0 Then events.Add(New MidFile.MTrk.ChangeToneEvent() With {.Wait = {0}, .Tone = StartTone.Value})
-            ' Starts at 64, so a first sample with tone 64 emits no program change.
-            Dim beforeTone As Byte = 64
+            ' Starts outside the tone range, so the first sample always emits its program change.
+            Dim beforeTone As Integer = -1
             For Each sampleItem In SampleList
 
                 If (sampleItem.Tone <> beforeTone) Then '换音色

@@ -10,18 +10,18 @@ Public Class SampleInterpreter
         ''' Members are consecutive semitones, so the chosen key is the MIDI code of note "1" with
         ''' no octave marks.
         ''' </summary>
-        C = 58
-        _C = 59
-        D = 60
-        _D = 61
-        E = 62
-        F = 63
-        _F = 64
-        G = 65
-        _G = 66
-        A = 67
-        _A = 68
-        B = 69
+        C = 60
+        _C = 61
+        D = 62
+        _D = 63
+        E = 64
+        F = 65
+        _F = 66
+        G = 67
+        _G = 68
+        A = 69
+        _A = 70
+        B = 71
     End Enum
 
     Public Property Qd As Integer = QuDiao.C
@@ -33,9 +33,9 @@ Public Class SampleInterpreter
 
     Dim Sample As List(Of SampleUnit)
     Public Function StringToSample(expression As String) As List(Of SampleUnit)
-        ' Tokens split on single spaces; an empty or non-matching token gives empty groups, and
-        ' converting those to Integer throws.
-        Sample = expression.Trim.Split(" ").Select(Function(i) New SampleUnit With
+        ' Tokens split on spaces, runs of spaces included; a non-matching token gives empty
+        ' groups, and converting those to Integer throws.
+        Sample = expression.Trim.Split(" "c, StringSplitOptions.RemoveEmptyEntries).Select(Function(i) New SampleUnit With
             {
                 .Tone = NoteRegex.Match(i).Groups("tone").Value,
                 .Note = New Note With
@@ -75,7 +75,7 @@ Public Class SampleInterpreter
             OctaveOverturn += 1
         End If
         BaseS = note.Trim({"'"c})
-        ' An unlisted name gives -1. Example: key C (58), "5'" gives 58 + 12 + 7 = 77.
+        ' An unlisted name gives -1. Example: key C (60), "5'" gives 60 + 12 + 7 = 79.
         TmpBair = BaseNotes.ToList.IndexOf(BaseS)
         '八度转换
         Return (Base) + (OctaveOverturn * BaseNotes.Length) + TmpBair

@@ -110,8 +110,8 @@ Public Class ChatViewModel : Implements INotifyPropertyChanged
                                                           End Sub)
 
     ''' <summary>
-    ''' Routes through ShowHideMsgCommand, which toggles visibility. Calling this while a message is
-    ''' showing hides it.
+    ''' Routes through ShowHideMsgCommand, which shows the announcement, also in place of a message
+    ''' that is showing.
     ''' </summary>
     Public Property ShowGongGaoCommand As ICommand = New Command(Sub()
                                                                      If String.IsNullOrWhiteSpace(App.GlobalAlert) Then
@@ -159,10 +159,11 @@ Public Class ChatViewModel : Implements INotifyPropertyChanged
     End Property
 
     ''' <summary>
-    ''' Sets the text first, then flips visibility, so the same command both shows and hides.
+    ''' Sets the text first. A message shows, also over one that is showing; without one (the close
+    ''' button) visibility flips, so the same command both shows and hides.
     ''' </summary>
     Public Property ShowHideMsgCommand As ICommand = New Command(Sub(p As String)
                                                                      Me.Msg = p
-                                                                     Me.IsMsgVisible = Not Me.IsMsgVisible
+                                                                     Me.IsMsgVisible = p IsNot Nothing OrElse Not Me.IsMsgVisible
                                                                  End Sub)
 End Class

@@ -31,9 +31,8 @@ Public Class DetailViewModel : Implements INotifyPropertyChanged
             End Sub)
         MidiHelper.ShowHideMsgCommand = New Command(Sub(p As String)
                                                         Msg = p
-                                                        ' This flips visibility rather than showing it, so
-                                                        ' two messages in a row hide the second one.
-                                                        IsMsgVisible = Not IsMsgVisible
+                                                        ' A message shows, also right after another one.
+                                                        IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
                                                     End Sub)
     End Sub
 
@@ -71,9 +70,10 @@ end
         End Get
         Set(value As CodeItem)
             _CurCodeItem = value
-            ' Only this name is raised, so bindings to Title and CurCode are not refreshed when
-            ' the item is replaced.
+            ' Title and CurCode read from the item, so their bindings are refreshed too.
             RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs("CurCodeItem"))
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs("Title"))
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs("CurCode"))
         End Set
     End Property
 
@@ -191,16 +191,16 @@ end
                     Else
                         ' This is a fourteen-digit local stamp, so 2:05:09 PM ends in "140509" and
                         ' text order matches time order.
-                        Await AddMineList(New CodeItem With {
+                        If Not Await AddMineList(New CodeItem With {
                             .code = code,
                             .title = name,
                             .publisher = xconfig.@name,
                             .pubtime = Now.ToString("yyyyMMddHHmmss")
-                                      })
+                                      }) Then ShowHideMsgCommand.Execute("保存失败！")
                     End If
                 End If
             Catch ex As Exception
-                ShowHideMsgCommand.Execute("投稿失败:未知错误！")
+                ShowHideMsgCommand.Execute("保存失败:" & ex.Message)
             End Try
         End Sub)
 
@@ -283,8 +283,9 @@ end
     Public Property ShowHideMsgCommand As ICommand = New Command(
         Sub(p As String)
             Msg = p
-            ' Each call flips visibility, so the same command both shows and hides the message.
-            IsMsgVisible = Not IsMsgVisible
+            ' A message shows, also over one that is showing; a call without one (the close
+            ' button) flips visibility, so the same command both shows and hides the message.
+            IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
         End Sub)
 
 End Class

@@ -25,10 +25,11 @@ end
     'CodeItem里的title,publisher,code可以在导航时传递值，这样在更名字导航时respubuid就有值了，就可以修改原来的作品而不是保存新作品了
     Public Property CurCodeItem As DataHelper.CodeItem
         Set(value As DataHelper.CodeItem)
-            ' Only CurCodeItem is announced here; views bound to Title or CurCode are not told
-            ' that the item changed.
+            ' Views bound to Title or CurCode are told too, as both read from the item.
             _CurCodeItem = value
             RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(NameOf(CurCodeItem)))
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(NameOf(Title)))
+            RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs(NameOf(CurCode)))
         End Set
         Get
             Return _CurCodeItem
@@ -190,12 +191,12 @@ end
                                                                          ' Only the name is stored as publisher, although the
                                                                          ' contact is also required. pubtime is always 14
                                                                          ' digits, so sorting it as text gives time order.
-                                                                         Await AddMineList(New CodeItem With {.code = code, .title = saveTitle,
+                                                                         If Not Await AddMineList(New CodeItem With {.code = code, .title = saveTitle,
                                                                              .publisher = infonode.@name,
-                                                                             .pubtime = DateTime.Now.ToString("yyyyMMddHHmmss")})
+                                                                             .pubtime = DateTime.Now.ToString("yyyyMMddHHmmss")}) Then ShowHideMsgCommand.Execute("保存失败！")
                                                                      End If
                                                                  Catch ex As Exception
-                                                                     ShowHideMsgCommand.Execute("投稿失败:未知错误！")
+                                                                     ShowHideMsgCommand.Execute("保存失败:" & ex.Message)
                                                                  End Try
                                                              End Sub)
 
@@ -277,7 +278,7 @@ end
                                                  End Sub)
             .ShowHideMsgCommand = New Command(Sub(p As String)
                                                   Msg = p
-                                                  IsMsgVisible = Not IsMsgVisible
+                                                  IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
                                               End Sub)
         End With
     End Sub
@@ -319,11 +320,11 @@ end
         End Set
     End Property
     ''' <summary>
-    ''' This toggles visibility instead of setting it, so the same call shows or hides the message.
-    ''' Two messages in a row leave the second one hidden.
+    ''' A message shows, also over one that is showing; a call without one (the close button)
+    ''' toggles visibility, so the same command shows or hides the message.
     ''' </summary>
     Public Property ShowHideMsgCommand As ICommand = New Command(Sub(p As String)
                                                                     Msg = p
-                                                                    IsMsgVisible = Not IsMsgVisible
+                                                                    IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
                                                                 End Sub)
 End Class

@@ -13,7 +13,7 @@ Public Class GridCollection
     ''' ItemTemplate must be set before ItemsSource, because the change handler calls CreateContent
     ''' on it at once.
     ''' </summary>
-    Public Property ItemTemplateProperty As BindableProperty = BindableProperty.Create(NameOf(ItemTemplate), GetType(DataTemplate), GetType(GridCollection), Nothing, BindingMode.OneWay)
+    Public Shared ReadOnly ItemTemplateProperty As BindableProperty = BindableProperty.Create(NameOf(ItemTemplate), GetType(DataTemplate), GetType(GridCollection), Nothing, BindingMode.OneWay)
     Public Property ItemsSource() As IEnumerable
         Get
             Return GetValue(ItemsSourceProperty)
@@ -35,7 +35,10 @@ Public Class GridCollection
     ' 数据源改变的处理方法，用于添加新的UI组件到流式布局中。
     Public Shared Sub ItemsSourceChanged(ByVal bindable As BindableObject, ByVal oldValue As Object, ByVal newValue As Object)
         Dim grid As GridCollection = CType(bindable, GridCollection)
-        ' Children from an earlier source are not removed, so new cells follow them.
+        ' The cells and the change handler of an earlier source go first; no source leaves the grid empty.
+        If TypeOf oldValue Is INotifyCollectionChanged Then RemoveHandler CType(oldValue, INotifyCollectionChanged).CollectionChanged, grid.SourceChanged
+        grid.Children.Clear()
+        If newValue Is Nothing Then Return
         For Each cellModel In (CType(newValue, IEnumerable))
             ' 根据实际情况创建UI对象。
             Dim cell As BindableObject = CType(grid.ItemTemplate.CreateContent(), BindableObject)
@@ -43,7 +46,7 @@ Public Class GridCollection
             grid.Children.Add(cell)
         Next
         ' 注册集合数据变更事件处理方法。
-        If newValue.[GetType]() Is GetType(ObservableCollection(Of Object)) Then AddHandler CType(newValue, ObservableCollection(Of Object)).CollectionChanged, Sub(s, e)
+        grid.SourceChanged = Sub(s, e)
             ' UI数据添加处理。
             If e.Action = NotifyCollectionChangedAction.Add Then
                 ' New cells go to the end whatever the item's index. Move, Replace and Reset are
@@ -69,5 +72,7 @@ Public Class GridCollection
                 Next
             End If
         End Sub
+        If TypeOf newValue Is INotifyCollectionChanged Then AddHandler CType(newValue, INotifyCollectionChanged).CollectionChanged, grid.SourceChanged
     End Sub
+    Private SourceChanged As NotifyCollectionChangedEventHandler
 End Class

@@ -62,9 +62,9 @@ Public Class IndexViewModel
     Public Property ShowHideMsgCommand As ICommand = New Command(Sub(ByVal p As Object)
 
                                                                      Msg = p
-                                                                     ' Toggles the popup, so the same command both opens
-                                                                     ' and closes it, and it replaces Msg in both cases.
-                                                                     IsMsgVisible = Not IsMsgVisible
+                                                                     ' A message opens the popup, also over one that is
+                                                                     ' open; without one (the close button) it toggles.
+                                                                     IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
 
                                                                  End Sub)
 
@@ -115,6 +115,8 @@ Public Class IndexViewModel
                                                                   Await loaddata()
 
                                                               Catch ex As Exception
+                                                                  ' The page that failed is asked for again next time.
+                                                                  curindex = curindex - 1
 
                                                                   ShowHideMsgCommand.Execute(ex.Message)
 
@@ -150,7 +152,7 @@ Public Class IndexViewModel
 
                                         App.GlobalAlert = fjo("Msg").ToString
 
-                                        ' Blank alerts are stored but never toggle the popup.
+                                        ' Blank alerts are stored but never show the popup.
                                         If Not String.IsNullOrWhiteSpace(App.GlobalAlert) Then
                                             ShowHideMsgCommand.Execute(App.GlobalAlert)
                                         End If
@@ -201,13 +203,11 @@ Public Class IndexViewModel
                 List.Add(innr)
 
             Next
-        Catch ex As Exception
-
+        Finally
+            ' Runs after both success and a failure, so the refresh indicator always stops; a
+            ' failure goes on to the command that loaded, which shows it.
+            IsRefreshing = False
         End Try
-
-        ' Runs after both success and a swallowed failure, so the refresh indicator always
-        ' stops.
-        IsRefreshing = False
 
     End Function
 

@@ -39,14 +39,15 @@ C0 1A
 FF 2F 00
 00 ")
     Public Sub New()
-        ' The header length is the big-endian count of Head bytes, 6. Head holds format 1, two
-        ' tracks, and 0x78 = 120 ticks per quarter note.
+        ' The header length is the big-endian count of Head bytes, 6. Head holds format 1, the
+        ' track count (set by ToBytes), and 0x78 = 120 ticks per quarter note.
         HeadLength = {0, 0, 0, 6}
         Head = {0, 1, 0, 2, 0, &H78}
     End Sub
     Public Function ToBytes() As Byte()
         ' MTrks must be non-null and non-empty, because Aggregate without a seed throws on an
-        ' empty sequence.
+        ' empty sequence. The header counts the global track and each of MTrks.
+        Head(3) = CByte(MTrks.Length + 1)
         Dim r = Flag.Concat(HeadLength).Concat(Head).Concat(GlobalMTrk).Concat(MTrks?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray()))
         Dim r1 = r.ToArray
         For Each i In r1
@@ -59,7 +60,7 @@ FF 2F 00
     Public Function ToBytes1() As Byte()
         ' The demo text is split on spaces and line breaks, and each token is parsed as one hex
         ' byte.
-        Dim s1() = demo.Value.Trim.Split(" "c, ControlChars.Cr, ControlChars.Lf)
+        Dim s1() = demo.Value.Trim.Split({" "c, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
         Return s1.Select(Function(s) Byte.Parse(s, Globalization.NumberStyles.HexNumber)).ToArray()
     End Function
     ''' <summary>
@@ -126,7 +127,7 @@ FF 2F 00
             Public Wait() As Byte = New Byte(0) {}
             Public Action As UpDownAction = UpDownAction.Down
             Public Note As Byte = 64
-            Public Speed As Byte = &HCC
+            Public Speed As Byte = 127
             Public Function ToBytes() As Byte() Implements IMidiEvent.ToBytes
                 ' Wait is the delta time before the status byte. 0x90 and 0x80 are note on and
                 ' note off on channel 0.

@@ -24,8 +24,9 @@ Public Class MidiHelper
             End If
             Dim samples = interpreter.StringToSample(Expression)
             Dim events As List(Of MTrk.IMidiEvent) = New List(Of MTrk.IMidiEvent)
-            ' A program change is emitted only when the tone differs from the previous sample's.
-            Dim lastTone As Byte = 64
+            ' A program change is emitted for the first sample and whenever the tone differs from
+            ' the previous sample's.
+            Dim lastTone As Integer = -1
             For Each s In samples
                 If s.Tone <> lastTone Then
                     events.Add(New MTrk.ChangeToneEvent With {.Wait = New Byte(0) {}, .Tone = s.Tone})

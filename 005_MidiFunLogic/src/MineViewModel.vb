@@ -60,9 +60,9 @@ Public Class MineViewModel
     Public Property ShowHideMsgCommand As ICommand = New Command(
         Sub(p As String)
             Msg = p
-            ' Toggles rather than shows, so a call while a message is visible hides it, even with
-            ' new text.
-            IsMsgVisible = Not IsMsgVisible
+            ' A message shows, also over one that is visible; a call without one (the close
+            ' button) toggles.
+            IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
         End Sub
         )
 #End Region
@@ -122,6 +122,8 @@ Public Class MineViewModel
             Try
                 Await loaddata()
             Catch ex As Exception
+                ' The page that failed is asked for again next time.
+                curindex -= 1
                 ShowHideMsgCommand.Execute(ex.Message)
             End Try
         End Sub
@@ -146,21 +148,25 @@ Public Class MineViewModel
     Private pagecount As Integer = 0
     Private curindex As Integer = 0
     Public Async Function loaddata() As Task
-        ' get pagecount
-        pagecount = Math.Ceiling(Await DataHelper.GetMineCount() / 20)
-        ' Clamps curindex to the last page, so MoreCommand past the end reloads that page instead
-        ' of asking beyond it.
-        If (curindex >= pagecount - 1) Then
-            HasMore = False
-            curindex = pagecount - 1
-        Else
-            HasMore = True
-        End If
-        ' The page number passed is one more than curindex.
-        For Each item In Await DataHelper.GetMineList(curindex + 1, 20)
-            List.Add(item)
-        Next
-        IsRefreshing = False
+        Try
+            ' get pagecount
+            pagecount = Math.Ceiling(Await DataHelper.GetMineCount() / 20)
+            ' Clamps curindex to the last page, so MoreCommand past the end reloads that page
+            ' instead of asking beyond it.
+            If (curindex >= pagecount - 1) Then
+                HasMore = False
+                curindex = pagecount - 1
+            Else
+                HasMore = True
+            End If
+            ' The page number passed is one more than curindex.
+            For Each item In Await DataHelper.GetMineList(curindex + 1, 20)
+                List.Add(item)
+            Next
+        Finally
+            ' Also after a failure, so the refresh indicator always stops.
+            IsRefreshing = False
+        End Try
     End Function
 
 #End Region

@@ -9,7 +9,8 @@ Public Class MqttHelper
 
     Public ReadOnly Property IsConnected As Boolean
         Get
-            Return mqttClient?.IsConnected
+            ' False before any connect attempt, while there is no client yet.
+            Return If(mqttClient?.IsConnected, False)
         End Get
     End Property
     Public Async Function ConnectMqttServer(server As String, port As String, user As String, passWord As String, clientId As String) As Task(Of MqttClientConnectResult)

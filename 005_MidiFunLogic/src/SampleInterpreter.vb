@@ -86,18 +86,18 @@ Public Class SampleInterpreter
     ''' Codes rise by one per semitone; the chosen member is the code of degree 1.
     ''' </summary>
     Public Enum QuDiao
-        C = 58
-        _C = 59
-        D = 60
-        _D = 61
-        E = 62
-        F = 63
-        _F = 64
-        G = 65
-        _G = 66
-        A = 67
-        _A = 68
-        B = 69
+        C = 60
+        _C = 61
+        D = 62
+        _D = 63
+        E = 64
+        F = 65
+        _F = 66
+        G = 67
+        _G = 68
+        A = 69
+        _A = 70
+        B = 71
     End Enum
     Public Property Qd As Integer = QuDiao.C
     Private NoteRegex As New Regex("(?<tone>\d+)\:(?<note>[\d|\#|\-|\']+)\.(?<weight>\d+)\~(?<duration>\d+)\-(?<wait>\d+)", RegexOptions.IgnoreCase)
@@ -108,9 +108,9 @@ Public Class SampleInterpreter
     ''' <param name="expression"></param>
     Public Function StringToSample(expression As String) As List(Of SampleUnit)
         '样本按空格分割
-        Sample = expression.Trim().Split(" ").Select(Function(i)
-                                                         ' An empty piece, as from two spaces in a row, gives
-                                                         ' empty groups and the Integer conversion throws.
+        Sample = expression.Trim().Split(" "c, StringSplitOptions.RemoveEmptyEntries).Select(Function(i)
+                                                         ' Two spaces in a row give no empty piece; a piece that
+                                                         ' does not match gives empty groups and throws.
                                                          Dim su As SampleUnit = New SampleUnit With {.Tone = NoteRegex.Match(i).Groups("tone").Value,
                                                              .Note = New Note With {.SimpleNotation = NoteRegex.Match(i).Groups("note").Value,
                                                              .MidiCode = NoteStrToCode(NoteRegex.Match(i).Groups("note").Value)},
@@ -122,8 +122,8 @@ Public Class SampleInterpreter
         Return Sample
     End Function
     ''' <summary>
-    ''' Shifts by 12 per apostrophe, up to three on each side. With Qd 58, "5'" gives 58+12+7=77 and
-    ''' "'1" gives 46; "-" is not in the list and gets index -1.
+    ''' Shifts by 12 per apostrophe, up to three on each side. With Qd 60, "5'" gives 60+12+7=79 and
+    ''' "'1" gives 48; "-" is not in the list and gets index -1.
     ''' </summary>
     Public Function NoteStrToCode(note As String) As Integer
         Dim scaleStr As String = "1,1#,2,2#,3,4,4#,5,5#,6,6#,7"

@@ -10,11 +10,10 @@ Public Class SqliteHelper
         ' ticks.
         con = New SQLiteAsyncConnection(dbPath, SQLiteOpenFlags.ReadWrite Or SQLiteOpenFlags.Create Or SQLiteOpenFlags.SharedCache, True)
         Try
-            ' The table is created only when CodeItem is not yet mapped; creation runs without
-            ' being awaited and its errors are dropped.
+            ' The table is created only when CodeItem is not yet mapped; creation is waited for, so
+            ' the first query finds the table, and its errors are dropped.
             If Not con.TableMappings.Any(Function(m) m.MappedType.Name = GetType(CodeItem).Name) Then
-                con.CreateTableAsync(GetType(CodeItem)).SafeFireAndForget(False, Sub(err)
-                                                                               End Sub)
+                con.CreateTableAsync(GetType(CodeItem)).Wait()
             End If
         Catch ex As Exception
         End Try
@@ -23,9 +22,8 @@ Public Class SqliteHelper
     Public Async Function GetMineCodes(Optional page As Integer = 1, Optional pageSize As Integer = 20) As Task(Of List(Of CodeItem))
         ' Page 3 with pageSize 20 gives offset 40, skipping rows 1-40.
         Dim offset = (page - 1) * pageSize
-        Dim list = Await con.QueryAsync(Of CodeItem)($"select * from [MineCodes] order by pubtime limit {pageSize} offset {offset}")
-        ' The page is cut in ascending pubtime order; only the rows inside it are reversed to
-        ' newest first.
+        Dim list = Await con.QueryAsync(Of CodeItem)($"select * from [MineCodes] order by pubtime desc limit {pageSize} offset {offset}")
+        ' Pages are cut newest first, so page 1 holds the newest rows.
         Return list.OrderByDescending(Function(i) i.pubtime).ToList
     End Function
 

@@ -14,6 +14,8 @@ Public Class StackCollection
     ''' </summary>
     Public Shared Sub ItemsSourceChanged(bindable As BindableObject, oldValue As Object, newValue As Object)
         With DirectCast(bindable, StackCollection)
+            ' The earlier source's changes no longer reach this control.
+            If TypeOf oldValue Is INotifyCollectionChanged Then RemoveHandler DirectCast(oldValue, INotifyCollectionChanged).CollectionChanged, .SourceChanged
             .Children.Clear()
             If newValue IsNot Nothing Then
                 For Each i In newValue
@@ -21,10 +23,10 @@ Public Class StackCollection
                     o.BindingContext = i
                     .Children.Add(o)
                 Next
-                ' Change tracking is attached only if the runtime type is exactly
-                ' ObservableCollection(Of Object); other sources are a one-time snapshot.
-                If newValue.GetType Is GetType(ObservableCollection(Of Object)) Then
-                    AddHandler DirectCast(newValue, ObservableCollection(Of Object)).CollectionChanged, Sub(s, e)
+                ' Change tracking is attached to any source that announces its changes; other
+                ' sources are a one-time snapshot.
+                If TypeOf newValue Is INotifyCollectionChanged Then
+                    .SourceChanged = Sub(s, e)
                                                                                                             ' Only Add and Remove are followed; added views are
                                                                                                             ' appended at the end regardless of the insert
                                                                                                             ' index.
@@ -49,10 +51,12 @@ Public Class StackCollection
                                                                                                                 Next
                                                                                                             End If
                                                                                                         End Sub
+                    AddHandler DirectCast(newValue, INotifyCollectionChanged).CollectionChanged, .SourceChanged
                 End If
             End If
         End With
     End Sub
+    Private SourceChanged As NotifyCollectionChangedEventHandler
     ''' <summary>
     ''' 可绑定的数据源(类型:IENumerable)
     ''' </summary>
@@ -67,7 +71,7 @@ Public Class StackCollection
     ''' <summary>
     ''' 可绑定的数据模板(类型:DataTemplate)
     ''' </summary>
-    Public Property ItemTemplateProperty As BindableProperty = BindableProperty.Create("ItemTemplate", GetType(DataTemplate), GetType(StackCollection), Nothing, defaultBindingMode:=BindingMode.TwoWay)
+    Public Shared ReadOnly ItemTemplateProperty As BindableProperty = BindableProperty.Create("ItemTemplate", GetType(DataTemplate), GetType(StackCollection), Nothing, defaultBindingMode:=BindingMode.TwoWay)
     ''' <summary>
     ''' Read on each add, so a new template applies only to views built afterwards.
     ''' </summary>

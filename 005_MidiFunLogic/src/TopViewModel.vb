@@ -51,12 +51,12 @@ Public Class TopViewModel
         End Set
     End Property
     ''' <summary>
-    ''' Msg is set before the toggle, so a call made while the overlay is visible hides it even if a
-    ''' new message is passed.
+    ''' A message shows the overlay, also when it is visible already; a call without one (the close
+    ''' button) toggles it.
     ''' </summary>
     Public Property ShowHideMsgCommand As ICommand = New Command(Sub(p As String)
                                                                      Me.Msg = p
-                                                                     IsMsgVisible = Not IsMsgVisible
+                                                                     IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
                                                                  End Sub)
     Private _Msg As String
     Private _IsRefreshing As Boolean = False
@@ -101,6 +101,8 @@ Public Class TopViewModel
                                                                   Me.curindex += 1
                                                                   Await Me.loaddata()
                                                               Catch ex As Exception
+                                                                  ' The page that failed is asked for again next time.
+                                                                  Me.curindex -= 1
                                                                   ShowHideMsgCommand.Execute(ex.Message)
                                                               End Try
                                                           End Sub)
@@ -136,12 +138,10 @@ Public Class TopViewModel
             For Each item As DataHelper.CodeItem In ls
                 List.Add(item)
             Next
-        Catch ex As Exception
-
+        Finally
+            ' Runs after success or failure, so the refresh indicator always stops; a failure goes
+            ' on to the command that loaded, which shows it.
+            IsRefreshing = False
         End Try
-
-
-        ' Runs after success or failure, so the refresh indicator always stops.
-        IsRefreshing = False
     End Function
 End Class

@@ -15,6 +15,8 @@ Public Class WrapCollection
     ''' </summary>
     Public Shared Sub ItemsSourceChanged(bindable As BindableObject, oldValue As Object, newValue As Object)
         With DirectCast(bindable, WrapCollection)
+            ' The earlier source's changes no longer reach this control.
+            If TypeOf oldValue Is INotifyCollectionChanged Then RemoveHandler DirectCast(oldValue, INotifyCollectionChanged).CollectionChanged, .SourceChanged
             .Children.Clear()
             If newValue IsNot Nothing Then
                 For Each i In newValue
@@ -22,11 +24,10 @@ Public Class WrapCollection
                     o.BindingContext = i
                     .Children.Add(o)
                 Next
-                ' Live updates are wired only when the runtime type is exactly
-                ' ObservableCollection(Of Object); any other IEnumerable is shown as it was when
-                ' assigned.
-                If newValue.GetType Is GetType(ObservableCollection(Of Object)) Then
-                    AddHandler DirectCast(newValue, ObservableCollection(Of Object)).CollectionChanged, Sub(s, e)
+                ' Live updates are wired for any source that announces its changes; any other
+                ' IEnumerable is shown as it was when assigned.
+                If TypeOf newValue Is INotifyCollectionChanged Then
+                    .SourceChanged = Sub(s, e)
                                                                                                             ' Only Add and Remove are mirrored. New views always
                                                                                                             ' go to the end, whatever index the items were
                                                                                                             ' inserted at in the source.
@@ -52,10 +53,12 @@ Public Class WrapCollection
                                                                                                                 Next
                                                                                                             End If
                                                                                                         End Sub
+                    AddHandler DirectCast(newValue, INotifyCollectionChanged).CollectionChanged, .SourceChanged
                 End If
             End If
         End With
     End Sub
+    Private SourceChanged As NotifyCollectionChangedEventHandler
     ''' <summary>
     ''' 可绑定的数据源(类型:IENumerable)
     ''' </summary>
@@ -70,7 +73,7 @@ Public Class WrapCollection
     ''' <summary>
     ''' 可绑定的数据模板(类型:DataTemplate)
     ''' </summary>
-    Public Property ItemTemplateProperty As BindableProperty = BindableProperty.Create("ItemTemplate", GetType(DataTemplate), GetType(StackCollection), Nothing, defaultBindingMode:=BindingMode.TwoWay)
+    Public Shared ReadOnly ItemTemplateProperty As BindableProperty = BindableProperty.Create("ItemTemplate", GetType(DataTemplate), GetType(StackCollection), Nothing, defaultBindingMode:=BindingMode.TwoWay)
     ''' <summary>
     ''' Read at every add, so a changed template affects only views created afterwards.
     ''' </summary>

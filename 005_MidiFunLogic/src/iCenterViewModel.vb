@@ -19,11 +19,11 @@ Public Class iCenterViewModel
                      End If
                      Return False
                  End Function
-        ' One command toggles the panel both ways, and Msg is overwritten with the parameter even
-        ' when hiding.
+        ' One command shows a message, also over one that is showing, and without one (the close
+        ' button) toggles the panel; Msg is overwritten with the parameter even when hiding.
         ShowHideMsgCommand = New Command(Sub(p As String)
                                              Msg = p
-                                             IsMsgVisible = Not IsMsgVisible
+                                             IsMsgVisible = p IsNot Nothing OrElse Not IsMsgVisible
                                          End Sub)
         ' Every app element needs all five attributes; a missing one leaves that property Nothing
         ' through the i.@Name lookup.

@@ -41,18 +41,19 @@ Public Class iPlayerViewModel
                                                      ShowHideMsgCommand.Execute(ex.Message)
                                                  End Try
                                              End Sub)
-        PlayCommand = New Command(Sub(mid As String)
+        PlayCommand = New Command(Async Sub(mid As String)
                                       Try
                                           If String.IsNullOrWhiteSpace(mid) Then Exit Sub
                                           If mid.StartsWith("http://") Then
-                                              Dim client As New Net.WebClient
-                                              ' The name resolves to the second, so two downloads
-                                              ' in the same second write to the same file.
-                                              Dim file = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), $"mid_{Date.Now.ToString("yyyyMMddHHmmss")}.mid")
-                                              ' Blocks the calling thread until the download
-                                              ' finishes.
-                                              client.DownloadFile(mid, file)
-                                              mid = file
+                                              Using client As New Net.WebClient
+                                                  ' The name resolves to the second, so two downloads
+                                                  ' in the same second write to the same file.
+                                                  Dim file = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), $"mid_{Date.Now.ToString("yyyyMMddHHmmss")}.mid")
+                                                  ' Awaited, so the interface keeps running while the
+                                                  ' file downloads.
+                                                  Await client.DownloadFileTaskAsync(mid, file)
+                                                  mid = file
+                                              End Using
                                           End If
                                           ' Stops and releases every existing player first, so
                                           ' only one tune plays at a time.
@@ -75,7 +76,12 @@ Public Class iPlayerViewModel
                                       Try
                                           For Each player In MediaPlayerList
                                               If player IsNot Nothing Then
-                                                  player.[Stop]()
+                                                  ' A player whose source never loaded can't stop; it
+                                                  ' is still reset and released with the others.
+                                                  Try
+                                                      player.[Stop]()
+                                                  Catch ex As Exception
+                                                  End Try
                                                   player.Reset()
                                                   player.Release()
                                                   player = Nothing
@@ -90,16 +96,15 @@ Public Class iPlayerViewModel
 
         ShowHideMsgCommand = New Command(Sub(p As String)
                                              Me.Msg = p
-                                             ' Toggles rather than sets. A call while the message
-                                             ' is visible hides it, even though Msg still takes
-                                             ' the new text.
-                                             Me.IsMsgVisible = Not Me.IsMsgVisible
+                                             ' A message shows, also over one that is visible; a
+                                             ' call without one (the close button) toggles.
+                                             Me.IsMsgVisible = p IsNot Nothing OrElse Not Me.IsMsgVisible
                                          End Sub)
         ' Replaces the helper's command on the shared Current instance, so helper messages reach
         ' the most recently created view model.
         MidiHelper.ShowHideMsgCommand = New Command(Sub(p As String)
                                                         Me.Msg = p
-                                                        Me.IsMsgVisible = Not Me.IsMsgVisible
+                                                        Me.IsMsgVisible = p IsNot Nothing OrElse Not Me.IsMsgVisible
                                                     End Sub)
     End Sub
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged

@@ -38,11 +38,14 @@ namespace Android.Media
             IsPlaying = true;
         }
 
-        public void Stop() { Check(true); IsPlaying = false; IsPrepared = false; }
+        /// <summary>Only a prepared (or already stopped) player can stop.</summary>
+        public void Stop() { Check(IsPrepared || stopped); IsPlaying = false; IsPrepared = false; stopped = true; }
 
-        public void Reset() { Check(true); IsPlaying = false; IsPrepared = false; DataSource = null; }
+        public void Reset() { Check(true); IsPlaying = false; IsPrepared = false; stopped = false; DataSource = null; }
 
         public void Release() { IsPlaying = false; IsReleased = true; }
+
+        bool stopped;
 
         void Check(bool state)
         {

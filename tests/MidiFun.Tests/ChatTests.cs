@@ -101,7 +101,7 @@ public class ChatTests
         await Publish(other, new Msg { Id = "other", Type = "msg", vh = "来自别人", SenderName = "别人", SenderHead = "user" });
         Host.Until(() => LogicApp.Current.Msgs.LastOrDefault()?.vh == "来自别人");
         Assert.Equal("incoming", LogicApp.Current.Msgs.Last().InOutType);
-        Assert.Equal(unread + 1, center.GlobalNotifyStates.NewMsgCount);
+        Host.Until(() => center.GlobalNotifyStates.NewMsgCount == unread + 1);
 
         center.PageNavCommand.Execute("Chat");
         var shown = ((ViewCell)Host.Find<ListView>(Host.Top(frame)).TemplatedItems.Last()).View;
@@ -121,15 +121,19 @@ public class ChatTests
         vm.IsMsgVisible = false;
 
         await Publish(other, new { Type = "alert", Msg = "今晚直播" });
-        Host.Until(() => LogicApp.GlobalAlert == "今晚直播");
-        Assert.Equal(("今晚直播", true), (LogicApp.IndexModel.Msg, LogicApp.IndexModel.IsMsgVisible));
+        Host.Until(() => LogicApp.IndexModel.Msg == "今晚直播" && LogicApp.IndexModel.IsMsgVisible);
+        Assert.Equal("今晚直播", LogicApp.GlobalAlert);
+        // A second announcement while the first shows takes its place.
+        await Publish(other, new { Type = "alert", Msg = "改到明晚" });
+        Host.Until(() => LogicApp.IndexModel.Msg == "改到明晚" && LogicApp.IndexModel.IsMsgVisible);
         vm.ShowGongGaoCommand.Execute(null);
-        Assert.Equal(("今晚直播", true), (vm.Msg, vm.IsMsgVisible));
+        Assert.Equal(("改到明晚", true), (vm.Msg, vm.IsMsgVisible));
     }
 
     [Fact]
     public void ConnectionStateFollowsTheBrokerAndTheChatReconnects()
     {
+        Assert.False(new MqttHelper().IsConnected);
         var (_, chat, vm) = OpenChat();
         Host.Sign("小明", "qq123");
         Assert.Equal("聊天服务已连接", vm.GlobalNotifyStates.MqConnectedState);

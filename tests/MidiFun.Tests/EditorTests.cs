@@ -77,6 +77,32 @@ public class EditorTests
     }
 
     [Fact]
+    public void PlayerShowsEachFailedLoadAndStillStopsWhatPlaysNext()
+    {
+        var vm = (iPlayerViewModel)new iPlayer().BindingContext;
+        var missing = Path.Combine(Host.Home, "none.mid");
+        vm.PlayCommand.Execute(missing);
+        vm.PlayCommand.Execute(missing);
+        Assert.True(vm.IsMsgVisible);
+
+        var before = MediaPlayer.Created.Count;
+        vm.GoPlayCommand.Execute(new DataHelper.CodeItem { code = "DoQupu(11, 4, '1')" });
+        var player = NextPlayer(before);
+        vm.StopCommand.Execute(null);
+        Assert.True(player.IsReleased);
+        Assert.False(player.IsPlaying);
+    }
+
+    [Fact]
+    public void AnotherPieceShowsItsTitleAndCode()
+    {
+        var (_, editor, vm) = OpenEditor("DoQupu(11, 4, '1')");
+        vm.CurCodeItem = new DataHelper.CodeItem { title = "换曲", code = "DoQupu(24, 4, '2')" };
+        Assert.Contains("换曲", editor.Descendants().OfType<Label>().Select(l => l.Text));
+        Assert.Equal("DoQupu(24, 4, '2')", Host.Find<myEditor>(editor).Text);
+    }
+
+    [Fact]
     public void ShareHandsTheMidFileOnOrShowsWhyNot()
     {
         var (_, _, vm) = OpenEditor("DoQupu(11, 4, '1')");

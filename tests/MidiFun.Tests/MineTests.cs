@@ -86,6 +86,7 @@ public class MineTests
         var vm = (MineViewModel)page.BindingContext;
         Host.Until(() => vm.List.Count == 20);
         Assert.True(vm.HasMore);
+        Assert.Equal((await DataHelper.GetMineList(1, 1000)).Take(20).Select(i => i.id), vm.List.Select(i => i.id));
         Assert.Equal(vm.List.OrderByDescending(i => i.pubtime), vm.List);
 
         vm.MoreCommand.Execute(null);
@@ -105,5 +106,24 @@ public class MineTests
         ((IListViewController)Host.Find<ListView>(page)).NotifyRowTapped(0, null);
         Host.Until(() => Host.Top(frame) is MidiFun.Editor);
         Assert.Same(vm.List[0], ((EditorViewModel)Host.Top(frame).BindingContext).CurCodeItem);
+    }
+
+    [Fact]
+    public async Task ARefreshWhoseStoreFailsStopsAndSaysWhy()
+    {
+        await DataHelper.GetMineCount();
+        using var db = new SQLite.SQLiteConnection(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "db.v1"));
+        db.Execute("alter table MineCodes rename to MineCodesAway");
+        try
+        {
+            var vm = (MineViewModel)Host.Content(Host.StartToFrame(), 2).BindingContext;
+            vm.IsRefreshing = true;
+            vm.RefreshCommand.Execute(null);
+            Host.Until(() => !vm.IsRefreshing && vm.IsMsgVisible);
+        }
+        finally
+        {
+            db.Execute("alter table MineCodesAway rename to MineCodes");
+        }
     }
 }

@@ -77,9 +77,17 @@ Public Class LuaCompileTests
         Assert.Equal(New Byte() {0, 1, 0, 2, 0, 120}, bytes.Skip(8).Take(6))
         Dim events = TrackEvents(bytes, 1)
         Assert.Equal({7, 11}, Programs(events))
-        Assert.Equal(New Byte() {&H90, 65, 127}, events(4))
-        Assert.Equal(New Byte() {&H90, 57, 0}, events(5))
+        Assert.Equal(New Byte() {&H90, 67, 127}, events(4))
+        Assert.Equal(New Byte() {&H90, 59, 0}, events(5))
     End Function
+
+    <Fact>
+    Public Sub OlderFileCountsEveryTrackAndKeepsDefaultVelocityInRange()
+        Dim file As New MidFile With {.MTrks = {New MidFile.MTrk With {.Events = {New MidFile.MTrk.UpDownEvent()}}, New MidFile.MTrk()}}
+        Dim bytes = file.ToBytes()
+        Assert.Equal(New Byte() {0, 1, 0, 3, 0, 120}, bytes.Skip(8).Take(6))
+        Assert.Equal(New Byte() {&H90, 64, 127}, TrackEvents(bytes, 1)(2))
+    End Sub
 
     <Theory>
     <InlineData("DoQupu(", "chunk")>

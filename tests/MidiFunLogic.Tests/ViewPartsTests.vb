@@ -67,6 +67,15 @@ Public Class ViewPartsTests
         Assert.Equal({a, b, c}, children.Select(Function(v) v.BindingContext))
         items.Remove(a)
         Assert.Equal({b, c}, children.Select(Function(v) v.BindingContext))
+
+        ' A typed source is followed too; the earlier source and its cells are let go.
+        Dim typed As New ObservableCollection(Of String) From {"x"}
+        layout.ItemsSource = typed
+        items.Add(a)
+        typed.Add("y")
+        Assert.Equal({"x", "y"}, children.Select(Function(v) v.BindingContext))
+        layout.ItemsSource = Nothing
+        Assert.Empty(children)
     End Sub
 
     <Fact>

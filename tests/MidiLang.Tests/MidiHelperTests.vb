@@ -39,11 +39,11 @@ Public Class MidiHelperTests
         Assert.Equal(New Byte() {
             0, &HFF, 32, 1, 0, 0, &HFF, 33, 1, 0,
             0, &HC0, 11,
-            &H81, &H7A, &H90, 58, 127,
-            125, &H90, 60, 127, 125, &H90, 62, 127,
-            83, &H90, 63, 127, 83, &H90, 65, 127, 83, &H90, 67, 127,
-            &H81, &H7A, &H90, 57, 0, &H81, &H7A, &H90, 57, 0,
-            &H81, &H7A, &H90, 70, 127, &H81, &H7A, &H90, 65 - 12, 127,
+            &H81, &H7A, &H90, 60, 127,
+            125, &H90, 62, 127, 125, &H90, 64, 127,
+            83, &H90, 65, 127, 83, &H90, 67, 127, 83, &H90, 69, 127,
+            &H81, &H7A, &H90, 59, 0, &H81, &H7A, &H90, 59, 0,
+            &H81, &H7A, &H90, 72, 127, &H81, &H7A, &H90, 67 - 12, 127,
             127, &HFF, 47, 0}, body)
     End Function
 
@@ -54,8 +54,8 @@ Public Class MidiHelperTests
         helper.DoQupu(64, 4, "1")
         helper.DoQupu(24, 4, "1")
         Dim body = Track(Await helper.CompileToMidBytes(), 0)
-        ' The SetTone change comes first; tone 64 equals the starting tone, 24 differs.
-        Assert.Equal(New Byte() {0, &HC0, 5, &H81, &H7A, &H90, 58, 127, 0, &HC0, 24, &H81, &H7A, &H90, 58, 127}, body.Skip(10).Take(16))
+        ' The SetTone change comes first, then each sample's tone where it changes, 64 included.
+        Assert.Equal(New Byte() {0, &HC0, 5, 0, &HC0, 64, &H81, &H7A, &H90, 60, 127, 0, &HC0, 24, &H81, &H7A, &H90, 60, 127}, body.Skip(10).Take(19))
     End Function
 
     <Fact>
@@ -65,9 +65,20 @@ Public Class MidiHelperTests
         Dim bytes = Await helper.CompileToMidBytes()
 
         Assert.Equal(New Byte() {0, 1, 0, 3, 0, 120}, bytes.Skip(8).Take(6))
-        Assert.Equal(New Byte() {0, &HFF, 32, 1, 0, 0, &HFF, 33, 1, 0, 0, &HC0, 11, &H81, &H7A, &H90, 58, 127, 127, &HFF, 47, 0}, Track(bytes, 0))
-        Assert.Equal(New Byte() {0, &HFF, 32, 1, 1, 0, &HFF, 33, 1, 0, 0, &HC1, 24, 125, &H91, 60, 127, 127, &HFF, 47, 0}, Track(bytes, 1))
+        Assert.Equal(New Byte() {0, &HFF, 32, 1, 0, 0, &HFF, 33, 1, 0, 0, &HC0, 11, &H81, &H7A, &H90, 60, 127, 127, &HFF, 47, 0}, Track(bytes, 0))
+        Assert.Equal(New Byte() {0, &HFF, 32, 1, 1, 0, &HFF, 33, 1, 0, 0, &HC1, 24, 125, &H91, 62, 127, 127, &HFF, 47, 0}, Track(bytes, 1))
     End Function
+
+    <Fact>
+    Public Sub TokensAndTheDemoReadPastRepeatedSpacesAndWindowsLineEnds()
+        Dim samples = New SampleInterpreter().StringToSample("11:1.100~1000-250  11:5'.100~1000-125")
+        Assert.Equal({60, 79}, samples.Select(Function(s) s.Note.MidiCode).ToArray())
+
+        Dim file As New MidFile()
+        Dim demo = file.ToBytes1()
+        file.demo = New XCData(file.demo.Value.Replace(vbLf, vbCrLf))
+        Assert.Equal(demo, file.ToBytes1())
+    End Sub
 
     <Theory>
     <InlineData(11, "")>
