@@ -62,6 +62,7 @@ public class EditorTests
     [Fact]
     public void PlayerOpenedWithAPieceCompilesItOrDownloadsItsFile()
     {
+        Host.StartToFrame();
         var before = MediaPlayer.Created.Count;
         MidiFun.Logic.App.NavParameter = new DataHelper.CodeItem { code = "DoQupu(11, 4, '5')" };
         new iPlayer();
@@ -79,6 +80,7 @@ public class EditorTests
     [Fact]
     public void PlayerShowsEachFailedLoadAndStillStopsWhatPlaysNext()
     {
+        Host.StartToFrame();
         var vm = (iPlayerViewModel)new iPlayer().BindingContext;
         var missing = Path.Combine(Host.Home, "none.mid");
         vm.PlayCommand.Execute(missing);

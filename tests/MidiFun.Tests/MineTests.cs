@@ -15,6 +15,7 @@ public class MineTests
     [Fact]
     public void SignatureShowsEditsAndSavesNameAndContact()
     {
+        Host.StartToFrame();
         File.Delete(ConfigFile);
         var page = new Uinfo();
         var vm = (UinfoViewModel)page.BindingContext;
