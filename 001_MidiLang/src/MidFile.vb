@@ -81,14 +81,7 @@ FF 2F 00
         ' MTrks must hold at least one track, because Aggregate has no seed and an empty list
         ' throws.
         Dim mtrkbytes = MTrks?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())
-        Dim bytelist1 As Byte() = bytelist.Concat(mtrkbytes).ToArray()
-
-
-        For index = 0 To bytelist1.Length - 1
-            Dim item = bytelist1(index)
-
-        Next
-        Return bytelist1
+        Return bytelist.Concat(mtrkbytes).ToArray()
     End Function
     Public Function ToBytes1() As Byte()
         Dim str = demo.Value.Trim().Split(New Char() {" ", vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
@@ -125,8 +118,8 @@ FF 2F 00
         ''' <summary>
         ''' Delta 0 followed by the channel prefix (FF 20 01) and port (FF 21 01) meta events.
         ''' </summary>
-        Public Channel() As Byte = New [Byte]() {0, &HFF, 32, 1, 0}
-        Public Port() As Byte = New [Byte]() {0, &HFF, 33, 1, 0}
+        Public Channel() As Byte = New Byte() {0, &HFF, 32, 1, 0}
+        Public Port() As Byte = New Byte() {0, &HFF, 33, 1, 0}
 
         ''' <summary>
         ''' A four-byte big-endian count of everything after the length field: Channel, Port, events
@@ -142,7 +135,6 @@ FF 2F 00
                     ' When Events is set it must not be empty, since Aggregate has no seed.
                     Dim eventBytes = Me.Events?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())
                     len += eventBytes.Concat(Me.Foot).Count()
-                    Dim buf = New Byte(4) {}
                     Return BitConverter.GetBytes(len).Reverse().ToArray()
                 End If
 
@@ -152,7 +144,7 @@ FF 2F 00
         ''' <summary>
         ''' A delta of 127 ticks, then the end-of-track meta event FF 2F 00.
         ''' </summary>
-        Public Foot() As Byte = New [Byte]() {127, &HFF, 47, 0}
+        Public Foot() As Byte = New Byte() {127, &HFF, 47, 0}
         Public Function ToBytes() As Byte()
             If Me.Events Is Nothing Then
                 Return Flag.Concat(MTrkLength).Concat(Foot).ToArray()
@@ -160,8 +152,7 @@ FF 2F 00
             Dim bytelist As IEnumerable(Of Byte) = Flag.Concat(MTrkLength).Concat(Channel).Concat(Port)
             '修正  Array.Concat(Of Byte))  到基础类型
             Dim eventbytes = Me.Events?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())
-            Dim rev = bytelist.Concat(eventbytes).Concat(Foot).ToArray()
-            Return rev
+            Return bytelist.Concat(eventbytes).Concat(Foot).ToArray()
         End Function
 
 #Region "这个想法是，音乐命令其实都是上下动作，或者改变乐器"
@@ -172,7 +163,7 @@ FF 2F 00
         Public Class UpDownEvent
             Implements IMidiEvent
             'Midi音乐有上下动作
-            Public Wait() As Byte = New [Byte](0) {}
+            Public Wait() As Byte = New Byte(0) {}
             Public Action As UpDownAction = UpDownAction.Down
             Public Note As Byte = 64
             Public Speed As Byte = 127
@@ -188,7 +179,7 @@ FF 2F 00
         Public Class ChangeToneEvent
             Implements IMidiEvent
             'Midi改变Channel的音色
-            Public Wait() As Byte = New [Byte](0) {}
+            Public Wait() As Byte = New Byte(0) {}
             Public Tone As Byte = 26
             Public Channel As Byte = 0
             Public Function ToBytes() As Byte() Implements IMidiEvent.ToBytes
