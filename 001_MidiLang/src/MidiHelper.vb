@@ -85,10 +85,10 @@ Public Class MidiHelper
                     beforeTone = sampleItem.Tone
                 End If
 
-                ' Status 144 + trackNo is note-on for that channel. Velocity 0 on "-" or "0" acts
-                ' as a note-off, and Wait is written as a variable-length delta time.
+                ' Down + trackNo is the note-on status for that channel. Velocity 0 on "-" or "0"
+                ' acts as a note-off, and Wait is written as a variable-length delta time.
                 events.Add(New MidFile.MTrk.UpDownEvent() With {.Wait = MidFile.Int32ToVlqBytes(sampleItem.Wait),
-                                                               .Action = CType((144 + trackNo), MidFile.MTrk.UpDownEvent.UpDownAction),
+                                                               .Action = CType(MidFile.MTrk.UpDownEvent.UpDownAction.Down + trackNo, MidFile.MTrk.UpDownEvent.UpDownAction),
                                                                .Note = CType(sampleItem.Note.MidiCode, Byte),
                                                                .Speed = CType(If(sampleItem.Note.SimpleNotation = "-" Or sampleItem.Note.SimpleNotation = "0", 0, 127), Byte)}) '原设定值0-127
 
@@ -140,8 +140,8 @@ Public Class MidiHelper
         Next
 
         '下面是钢琴      
-        Dim qupu11 As New Qupu(4, f2, t2, 1000, "C")
-        For Each cmd In qupu11.ReadQupu(t2pu)
+        Dim qupu2 As New Qupu(4, f2, t2, 1000, "C")
+        For Each cmd In qupu2.ReadQupu(t2pu)
             Me.TrackExpression2 += cmd
         Next
 

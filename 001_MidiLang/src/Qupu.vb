@@ -44,7 +44,7 @@ Public Class Qupu
                 ' and two give 62.
                 Dim factor = Math.Pow(2, Regex.Matches(m.Value, "\/").Count)
                 For Each inner As Match In innerMatches
-                    result.Add(ReadSampleUnit(inner.Value, CInt(PaiChang \ CLng(factor))))
+                    result.Add(ReadSampleUnit(inner.Value, PaiChang \ CInt(factor)))
                 Next
             ElseIf m.Value.StartsWith("[") Then
                 Dim innerMatches = reg.Matches($"|{m.Value.Trim("["c).Trim("]"c)}|")

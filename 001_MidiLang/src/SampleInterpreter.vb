@@ -53,11 +53,11 @@ Public Class SampleInterpreter
     Function NoteStrToCode(note As String) As Integer
         ' Twelve entries, so each octave mark shifts the code by 12.
         Dim BaseNotes = "1,1#,2,2#,3,4,4#,5,5#,6,6#,7".Split(",")
-        Dim Base, TmpBair, OctaveOverturn As Int32
+        Dim Base, Interval, OctaveOverturn As Int32
         Dim BaseS As String
         Base = Qd
         OctaveOverturn = 0
-        TmpBair = 1
+        Interval = 1
         BaseS = "1"
         ' Leading apostrophes lower, trailing ones raise, up to three each.
         If note.StartsWith("'''") Then
@@ -76,8 +76,8 @@ Public Class SampleInterpreter
         End If
         BaseS = note.Trim({"'"c})
         ' An unlisted name gives -1. Example: key C (60), "5'" gives 60 + 12 + 7 = 79.
-        TmpBair = BaseNotes.ToList.IndexOf(BaseS)
+        Interval = BaseNotes.ToList.IndexOf(BaseS)
         '八度转换
-        Return (Base) + (OctaveOverturn * BaseNotes.Length) + TmpBair
+        Return (Base) + (OctaveOverturn * BaseNotes.Length) + Interval
     End Function
 End Class
