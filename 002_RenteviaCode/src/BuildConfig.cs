@@ -15,19 +15,19 @@ namespace Rentevia.Code
 		/// time; changing one needs those callers rebuilt.
 		/// </summary>
 		[global::Android.Runtime.RegisterAttribute ("BUILD_TYPE")]
-		public const string BuildType = (string) "release";
+		public const string BuildType = "release";
 
 		[global::Android.Runtime.RegisterAttribute ("DEBUG")]
-		public const bool Debug = (bool) false;
+		public const bool Debug = false;
 
 		[global::Android.Runtime.RegisterAttribute ("LIBRARY_PACKAGE_NAME")]
-		public const string LibraryPackageName = (string) "rentevia.code";
+		public const string LibraryPackageName = "rentevia.code";
 
 		[global::Android.Runtime.RegisterAttribute ("VERSION_CODE")]
-		public const int VersionCode = (int) 1;
+		public const int VersionCode = 1;
 
 		[global::Android.Runtime.RegisterAttribute ("VERSION_NAME")]
-		public const string VersionName = (string) "0.1";
+		public const string VersionName = "0.1";
 
 		internal static new System.IntPtr class_ref {
 			get {

@@ -10,49 +10,49 @@ namespace Rentevia.Code {
 
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='DOUBLE_SYMBOL_DELIMITED_MULTILINE']"
 		[Register ("DOUBLE_SYMBOL_DELIMITED_MULTILINE")]
-		public const int DoubleSymbolDelimitedMultiline = (int) (40);
+		public const int DoubleSymbolDelimitedMultiline = 40;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='DOUBLE_SYMBOL_LINE']"
 		[Register ("DOUBLE_SYMBOL_LINE")]
-		public const int DoubleSymbolLine = (int) (30);
+		public const int DoubleSymbolLine = 30;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='KEYWORD']"
 		[Register ("KEYWORD")]
-		public const int Keyword = (int) (1);
+		public const int Keyword = 1;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='LITERAL']"
 		[Register ("LITERAL")]
-		public const int Literal = (int) (4);
+		public const int Literal = 4;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='MAX_KEYWORD_LENGTH']"
 		[Register ("MAX_KEYWORD_LENGTH")]
-		public const int MaxKeywordLength = (int) (127);
+		public const int MaxKeywordLength = 127;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='NAME']"
 		[Register ("NAME")]
-		public const int Name = (int) (3);
+		public const int Name = 3;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='NORMAL']"
 		[Register ("NORMAL")]
-		public const int Normal = (int) (0);
+		public const int Normal = 0;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='NUMBER']"
 		[Register ("NUMBER")]
-		public const int Number = (int) (5);
+		public const int Number = 5;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='OPERATOR']"
 		[Register ("OPERATOR")]
-		public const int Operator = (int) (2);
+		public const int Operator = 2;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='SINGLE_SYMBOL_DELIMITED_A']"
 		[Register ("SINGLE_SYMBOL_DELIMITED_A")]
-		public const int SingleSymbolDelimitedA = (int) (50);
+		public const int SingleSymbolDelimitedA = 50;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='SINGLE_SYMBOL_DELIMITED_B']"
 		[Register ("SINGLE_SYMBOL_DELIMITED_B")]
-		public const int SingleSymbolDelimitedB = (int) (51);
+		public const int SingleSymbolDelimitedB = 51;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='SINGLE_SYMBOL_LINE_A']"
 		[Register ("SINGLE_SYMBOL_LINE_A")]
-		public const int SingleSymbolLineA = (int) (20);
+		public const int SingleSymbolLineA = 20;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='SINGLE_SYMBOL_LINE_B']"
 		[Register ("SINGLE_SYMBOL_LINE_B")]
-		public const int SingleSymbolLineB = (int) (21);
+		public const int SingleSymbolLineB = 21;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='SINGLE_SYMBOL_WORD']"
 		[Register ("SINGLE_SYMBOL_WORD")]
-		public const int SingleSymbolWord = (int) (10);
+		public const int SingleSymbolWord = 10;
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='Lexer']/field[@name='UNKNOWN']"
 		[Register ("UNKNOWN")]
-		public const int Unknown = (int) (-1);
+		public const int Unknown = -1;
 
 		/// <summary>
 		/// Each cb_ field creates its delegate on the first request and then holds it in a static

@@ -12,7 +12,7 @@ namespace Rentevia.Code
 
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='TextBuffer']/field[@name='MIN_GAP_SIZE']"
 		[Register ("MIN_GAP_SIZE")]
-		protected const int MinGapSize = (int) 50;
+		protected const int MinGapSize = 50;
 
 		// Metadata.xml XPath field reference: path="/api/package[@name='rentevia.code']/class[@name='TextBuffer']/field[@name='_contents']"
 		[Register ("_contents")]

@@ -12,16 +12,16 @@ namespace Rentevia.Code.Language.Javascript
 		/// no effect here until these lines are changed to match.
 		/// </summary>
 		[Register ("CHARLITERAL")]
-		public const int Charliteral = (int) 4;
+		public const int Charliteral = 4;
 
 		[Register ("STRING")]
-		public const int String = (int) 2;
+		public const int String = 2;
 
 		[Register ("YYEOF")]
-		public const int Yyeof = (int) -1;
+		public const int Yyeof = -1;
 
 		[Register ("YYINITIAL")]
-		public const int Yyinitial = (int) 0;
+		public const int Yyinitial = 0;
 
 		/// <summary>
 		/// The class name must match the Java class exactly. Every method and field lookup below is
