@@ -31,9 +31,9 @@ namespace MidiFun
             }
             
             vm.PageNavCommand = new Command<string>(async (p) => {
-                if(p.ToString().StartsWith("Browser://"))
+                if(p.StartsWith("Browser://"))
                 {
-                    App.PageNavParameter = p.ToString().Substring(10);
+                    App.PageNavParameter = p.Substring(10);
                     var page = new Browser();
                     await this.Navigation.PushModalAsync(page, false);
                 }

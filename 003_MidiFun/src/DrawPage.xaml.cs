@@ -25,13 +25,11 @@ namespace MidiFun
       // Each drawing change is stored as a serialised copy of the picture.
       drawView.DrawingImageChanged += async (s, e) =>
        {
-         var musicPicture = e;
-
          MusicPicture musicPictureSerialized = new MusicPicture()
          {
-           BackgroundColor = musicPicture.BackgroundColor,
+           BackgroundColor = e.BackgroundColor,
            // 2D array of Ints does not serialize well.
-           DotLayout = Newtonsoft.Json.JsonConvert.SerializeObject(musicPicture.DotLayout),
+           DotLayout = Newtonsoft.Json.JsonConvert.SerializeObject(e.DotLayout),
 
          };
          vm.AddPicture(musicPictureSerialized);
@@ -50,10 +48,10 @@ namespace MidiFun
       vm.CloseCmd = new Command<string>((p) =>
       {
         // "close" is matched first so that it never reaches the web call.
-        if (p.ToString() == "close")
+        if (p == "close")
         {
         }
-        else if (p.ToString() == "bCallBack")
+        else if (p == "bCallBack")
         {
           // The literal "bCallBack" is passed on as the argument.
           App.Model.WebCall(p);

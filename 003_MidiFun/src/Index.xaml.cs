@@ -14,9 +14,9 @@ namespace MidiFun
             var VM = new MidiFun.Logic.IndexViewModel();
             VM.PageNavCommand = new Command<string>(async (p) =>
             {
-                if (p.ToString().StartsWith("Browser://"))
+                if (p.StartsWith("Browser://"))
                 {
-                    App.PageNavParameter = p.ToString().Substring(10);
+                    App.PageNavParameter = p.Substring(10);
                     var page = new Browser();
                     await Navigation.PushModalAsync(page,false);
                 }

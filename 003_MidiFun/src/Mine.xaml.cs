@@ -23,9 +23,9 @@ namespace MidiFun
 
                     // The prefix form is checked first. A parameter matching no branch does
                     // nothing, and a null parameter would throw here.
-                    if (p.ToString().StartsWith("Browser://"))
+                    if (p.StartsWith("Browser://"))
                     {
-                        App.PageNavParameter = p.ToString().Substring(10);
+                        App.PageNavParameter = p.Substring(10);
                         var page = new Browser();
 
                         await Navigation.PushModalAsync(page, false);

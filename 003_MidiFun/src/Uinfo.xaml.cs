@@ -31,7 +31,7 @@ namespace MidiFun
 
         }
 
-        private async void ev(string p)
+        private async void PageBack(string p)
         {
             await Navigation.PopModalAsync();
         }

@@ -25,9 +25,9 @@ namespace MidiFun
             {
                 PageNavCommand = new Command<string>(async (p) =>
                 {
-                    if (p.ToString().StartsWith("Browser://"))
+                    if (p.StartsWith("Browser://"))
                     {
-                        App.PageNavParameter = p.ToString().Substring(10);
+                        App.PageNavParameter = p.Substring(10);
                         Browser sp = new Browser();
                         await Navigation.PushModalAsync(sp, false);
                     }
@@ -55,12 +55,12 @@ namespace MidiFun
                     {
                         await Navigation.PushModalAsync(new Uinfo());
                     }
-                    else if (p.ToString().StartsWith("Copy:"))
+                    else if (p.StartsWith("Copy:"))
                     {
                         // "Copy:" is 5 characters, so Substring(5) copies only the text after the
                         // prefix; "Copy:abc" puts "abc" on the clipboard and in the toast.
-                        await Clipboard.SetTextAsync(p.ToString().Substring(5));
-                        CrossToastPopUp.Current.ShowCustomToast("已复制：" + p.ToString().Substring(5), "#00B564", "#ffffff", ToastLength.Short);
+                        await Clipboard.SetTextAsync(p.Substring(5));
+                        CrossToastPopUp.Current.ShowCustomToast("已复制：" + p.Substring(5), "#00B564", "#ffffff", ToastLength.Short);
                     }
                 })
             };
@@ -69,11 +69,11 @@ namespace MidiFun
             BindingContext = viewModel;
         }
 
-        async void dl(string p)
+        async void PageNav(string p)
         {
-            if (p.ToString().StartsWith("Browser://"))
+            if (p.StartsWith("Browser://"))
             {
-                App.PageNavParameter = p.ToString().Substring(10);
+                App.PageNavParameter = p.Substring(10);
                 Browser sp = new Browser();
                 await Navigation.PushModalAsync(sp, false);
             }
@@ -101,10 +101,10 @@ namespace MidiFun
             {
                 await Navigation.PushModalAsync(new Uinfo());
             }
-            else if (p.ToString().StartsWith("Copy:"))
+            else if (p.StartsWith("Copy:"))
             {
-                await Clipboard.SetTextAsync(p.ToString().Substring(5));
-                CrossToastPopUp.Current.ShowCustomToast("已复制：" + p.ToString().Substring(5), "#00B564", "#ffffff", ToastLength.Short);
+                await Clipboard.SetTextAsync(p.Substring(5));
+                CrossToastPopUp.Current.ShowCustomToast("已复制：" + p.Substring(5), "#00B564", "#ffffff", ToastLength.Short);
             }
         }
 
