@@ -16,7 +16,7 @@ namespace MidiFun.Droid
         protected override void OnCreate(Bundle savedInstanceState)
         {
             // set white status bar
-            if ((int)Build.VERSION.SdkInt >= 21)
+            if (Build.VERSION.SdkInt >= BuildVersionCodes.Lollipop)
             {
                 // SetStatusBarColor exists only from API level 21, hence the version check.
                 Window.SetStatusBarColor(new Color(255, 255, 255));

@@ -39,7 +39,7 @@ namespace MidiFun.Droid.Code
             // Pushes element-side WordWrap changes to the native editor.
             if (e.PropertyName=="WordWrap")
             {
-                (edt as FreeScrollingTextField).WordWrap = (sender as myEditor).WordWrap;
+                edt.WordWrap = (sender as myEditor).WordWrap;
             }
         }
         protected override void OnElementChanged(ElementChangedEventArgs<myEditor> e)
@@ -66,11 +66,11 @@ namespace MidiFun.Droid.Code
                   {
                       return edt?.WordWrap??false;
                   };
-                e.NewElement.setWordWrap = aguta =>
+                e.NewElement.setWordWrap = wordWrap =>
                 {
                     if (edt!=null)
                     {
-                        edt.WordWrap = aguta;
+                        edt.WordWrap = wordWrap;
                         // Resets horizontal scroll so the view starts at column zero after
                         // wrapping changes the layout.
                         edt.ScrollX = 0;
