@@ -72,7 +72,7 @@ Public Class DataHelper
             ' The cert header is the digit count of the first 7 hex characters of a new GUID,
             ' followed by those characters. For example, "3fa9c01" has 4 digits, giving
             ' "43fa9c01".
-            Dim userid = userguid.ToString("N").Substring(0, 7).ToString
+            Dim userid = userguid.ToString("N").Substring(0, 7)
             Dim reg = New System.Text.RegularExpressions.Regex("\d")
             Dim numcount = reg.Matches(userid).Count
             Dim ucert = $"{numcount}{userid}"
@@ -80,10 +80,9 @@ Public Class DataHelper
             Dim pnvs = New Specialized.NameValueCollection
             pnvs.Add("data", HttpUtility.UrlEncode(rxs))
             Dim resultBytes = Await wc.UploadValuesTaskAsync(New Uri("http://codeshare.example/App_Apps/MidiFun/add"), "POST", pnvs)
-            Dim resultss = resultBytes
             ' Success needs the response body to be exactly "OK" after trimming, in any letter
             ' case. Any other reply or exception returns False.
-            If Encoding.UTF8.GetString(resultss).Trim.ToUpper = "OK" Then
+            If Encoding.UTF8.GetString(resultBytes).Trim.ToUpper = "OK" Then
                 Return True
             End If
         Catch ex As Exception

@@ -137,9 +137,8 @@ Public Class IndexViewModel
 
         ' A constructor cannot await, so the first load runs in the background and its errors
         ' are dropped by the empty handler.
-        Dim rn = loaddata()
-        TaskExtensions.SafeFireAndForget(rn, False, Sub(ex As Exception)
-                                                    End Sub)
+        TaskExtensions.SafeFireAndForget(loaddata(), False, Sub(ex As Exception)
+                                                            End Sub)
 
         MsgReceivedAction = Sub(ByVal t As String, ByVal s As String)
 

@@ -5,40 +5,40 @@ Imports Xamarin.Forms
 ''' and columns. Setters are private, so a value is fixed once constructed.
 ''' </summary>
 Friend Structure LayoutData
-    Private privateVisibleChildCount As Integer
-    Private privateCellSize As Size
-    Private privateRows As Integer
-    Private privateColumns As Integer
+    Private _VisibleChildCount As Integer
+    Private _CellSize As Size
+    Private _Rows As Integer
+    Private _Columns As Integer
     Public Property VisibleChildCount As Integer
         Get
-            Return privateVisibleChildCount
+            Return _VisibleChildCount
         End Get
         Private Set(value As Integer)
-            privateVisibleChildCount = value
+            _VisibleChildCount = value
         End Set
     End Property
     Public Property CellSize As Size
         Get
-            Return privateCellSize
+            Return _CellSize
         End Get
         Private Set(value As Size)
-            privateCellSize = value
+            _CellSize = value
         End Set
     End Property
     Public Property Rows As Integer
         Get
-            Return privateRows
+            Return _Rows
         End Get
         Private Set(value As Integer)
-            privateRows = value
+            _Rows = value
         End Set
     End Property
     Public Property Columns As Integer
         Get
-            Return privateColumns
+            Return _Columns
         End Get
         Private Set(value As Integer)
-            privateColumns = value
+            _Columns = value
         End Set
     End Property
     Public Sub New(visibleChildCount As Integer, cellSize As Size, rows As Integer, columns As Integer)

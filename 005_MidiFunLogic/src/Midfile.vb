@@ -75,7 +75,7 @@ FF 2F 00
         While ticks > 0
             ' The first group written ends up last after the reverse, so only it lacks the 0x80
             ' continuation bit.
-            buffer.Add(CByte(CInt(CByte(ticks And &H7F)) Or i))
+            buffer.Add(CByte((ticks And &H7F) Or i))
             ticks >>= 7
             i = &H80
         End While
@@ -97,23 +97,20 @@ FF 2F 00
             Get
                 ' With no events, the track body is only Foot, which is 4 bytes.
                 If Events Is Nothing Then Return {0, 0, 0, 4}
-                Dim lenght0 = Port.Count + ChangeTone.ToBytes().Count
-                Dim evlenght = Events?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())
+                Dim length0 = Port.Count + ChangeTone.ToBytes().Count
+                Dim evlength = Events?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())
                 ' The length must equal every byte ToBytes writes after the length field.
-                Dim lenght = lenght0 + evlenght.Concat(Foot).Count
-                Dim r(4) As Byte
+                Dim length = length0 + evlength.Concat(Foot).Count
                 ' Reversing assumes a little-endian machine and yields the 4-byte big-endian
                 ' length.
-                r = BitConverter.GetBytes(lenght).Reverse().ToArray
-                Return r
+                Return BitConverter.GetBytes(length).Reverse().ToArray
             End Get
         End Property
         Public Function ToBytes() As Byte()
             If Events Is Nothing Then
                 Return Flag.Concat(MTrkLength).Concat(Foot).ToArray()
             End If
-            Dim r = Flag.Concat(MTrkLength).Concat(Port).Concat(ChangeTone.ToBytes).Concat(Events?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())).Concat(Foot).ToArray()
-            Return r
+            Return Flag.Concat(MTrkLength).Concat(Port).Concat(ChangeTone.ToBytes).Concat(Events?.Select(Function(i) i.ToBytes()).Aggregate(Function(a, b) a.Concat(b).ToArray())).Concat(Foot).ToArray()
         End Function
         Public Interface IMidiEvent
             Function ToBytes() As Byte()
@@ -131,8 +128,7 @@ FF 2F 00
             Public Function ToBytes() As Byte() Implements IMidiEvent.ToBytes
                 ' Wait is the delta time before the status byte. 0x90 and 0x80 are note on and
                 ' note off on channel 0.
-                Dim r = Wait.Concat({Action, Note, Speed}).ToArray
-                Return r
+                Return Wait.Concat({Action, Note, Speed}).ToArray
             End Function
         End Class
         Public Class ChangeToneEvent
@@ -141,8 +137,7 @@ FF 2F 00
             Public Tone As Byte = 26
             Public Function ToBytes() As Byte() Implements IMidiEvent.ToBytes
                 ' 0xC0 is a program change on channel 0, and Tone is the program number.
-                Dim r = Wait.Concat({&HC0, Tone}).ToArray
-                Return r
+                Return Wait.Concat({&HC0, Tone}).ToArray
             End Function
         End Class
     End Class

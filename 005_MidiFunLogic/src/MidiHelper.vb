@@ -14,9 +14,8 @@ Public Class MidiHelper
             ' DoQupu only appends to Expression, so it is cleared here to keep an earlier script's
             ' notes out.
             Expression = ""
-            Dim result As String = code
-            Console.WriteLine(result)
-            lua.DoString(result, "chunk")
+            Console.WriteLine(code)
+            lua.DoString(code, "chunk")
             ' A script that never produces notes writes no file and returns Nothing.
             If String.IsNullOrWhiteSpace(Expression) Then
                 ShowHideMsgCommand?.Execute("没有有效音乐指令！")

@@ -26,9 +26,8 @@ Public Class MidiHelperWithLua
         Me.ClearExpressions
 
         Try
-            Dim l = code
-            Console.WriteLine(l)
-            lua.DoString(l, "chunk")
+            Console.WriteLine(code)
+            lua.DoString(code, "chunk")
             Return Await Me.CompileToMid
         Catch ex As Exception
             ShowHideMsgCommand?.Execute(ex.Message)

@@ -26,10 +26,10 @@ Public Class iPlayerViewModel
                                             PlayCommand.Execute(CType(mid, DataHelper.MidItem).url)
                                         End If
                                         If GetType(DataHelper.CodeItem) Is mid.GetType Then
-                                            GoComlieAndPlayCommand.Execute(mid)
+                                            GoCompileAndPlayCommand.Execute(mid)
                                         End If
                                     End Sub)
-        GoComlieAndPlayCommand = New Command(Async Sub(mid As DataHelper.CodeItem)
+        GoCompileAndPlayCommand = New Command(Async Sub(mid As DataHelper.CodeItem)
                                                  Try
                                                      Dim midurl = Await MidiHelper.CompileToMid(mid.code)
                                                      ' A blank compile result plays nothing and shows no
@@ -109,7 +109,7 @@ Public Class iPlayerViewModel
     End Sub
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
     Public Property GoPlayCommand As Input.ICommand
-    Public Property GoComlieAndPlayCommand As Input.ICommand
+    Public Property GoCompileAndPlayCommand As Input.ICommand
     Public Property PlayCommand As Input.ICommand
     Public Property StopCommand As Input.ICommand
     Public Property IsMsgVisible As Boolean
