@@ -71,13 +71,13 @@ FF 2F 00
         ' Zero needs this early return because the loop would emit no byte for it.
         If ticks = 0 Then Return New Byte(0) {}
         Dim buffer = New List(Of Byte)()
-        Dim i As Byte = 0
+        Dim extraBit As Byte = 0
         While ticks > 0
             ' The first group written ends up last after the reverse, so only it lacks the 0x80
             ' continuation bit.
-            buffer.Add(CByte((ticks And &H7F) Or i))
+            buffer.Add(CByte((ticks And &H7F) Or extraBit))
             ticks >>= 7
-            i = &H80
+            extraBit = &H80
         End While
         buffer.Reverse()
         Return buffer.ToArray()
